@@ -51,10 +51,10 @@ Public Class FrmEstructura
         ' The list and the text boxes bind to the table itself, while curMan comes from the (ds,
         ' "Estructura") path, which is a separate binding manager; its position is kept in step by
         ' hand in ListBox1_SelectedIndexChanged.
-        ListBox1.DataSource = ds.Tables("Estructura")
-        ListBox1.ValueMember = "Nombre_Rodal"
         'Declaramos el data manager para los cambios de filas
         curMan = CType(Me.BindingContext.Item(ds, "Estructura"), CurrencyManager)
+        ListBox1.DataSource = ds.Tables("Estructura")
+        ListBox1.ValueMember = "Nombre_Rodal"
         '---------------------------------------------------------------
         RellenaLista()
         ' Realiza el enlace del nombre del rodal con el textbox
