@@ -1,0 +1,16 @@
+Imports System.Reflection
+
+''' <summary>Reaches the forms' private handlers and fields, as the designer's Handles clauses do.</summary>
+Module Ayudas
+
+    Private Const Todos As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Function Llama(ByVal objeto As Object, ByVal nombre As String, ByVal ParamArray args() As Object) As Object
+        Return objeto.GetType().GetMethod(nombre, Todos).Invoke(objeto, args)
+    End Function
+
+    Function Campo(ByVal objeto As Object, ByVal nombre As String) As Object
+        Return objeto.GetType().GetField(nombre, Todos).GetValue(objeto)
+    End Function
+
+End Module
