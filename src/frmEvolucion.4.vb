@@ -1,7 +1,7 @@
 Partial Public Class frmEvolucion
     Inherits System.Windows.Forms.Form
 
-    Dim dvEvolucion As DataView
+    Dim dvEvolucion As New DataView
     Dim dvOrigen As DataView
     Dim Nombre As String
     Dim Id As Int16
@@ -24,7 +24,7 @@ Partial Public Class frmEvolucion
     ''' dataDs and dataV must be called first. dvOrigen(0) must supply Id_Rodal, Nombre_Rodal,
     ''' modelo, Ho, Edad, N, G and S.
     ''' </summary>
-    Private Sub frmEvolucion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmEvolucion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Rt1.LoadFile(AppPath(True) & "leyenda2.rtf")
 

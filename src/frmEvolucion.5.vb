@@ -1,7 +1,7 @@
 Partial Public Class frmEvolucion
     Inherits System.Windows.Forms.Form
 
-    Dim dataview1 As DataView
+    Dim dataview1 As New DataView
 
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents chkClara As System.Windows.Forms.CheckBox
@@ -16,7 +16,7 @@ Partial Public Class frmEvolucion
     End Sub
 
 
-    Private Sub chkFiltro_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkFiltro_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFiltro.CheckedChanged
         If chkFiltro.Checked Then
             ' Only rows of the stand in dvOrigen's first row are shown, optionally limited to the
             ' marked ones.
