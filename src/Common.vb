@@ -6,13 +6,14 @@ Module Common
         Dim md As Short = 1
         n = Len(path)
 
-        ' Grows the suffix from the right, so the first backslash found is the last one:
-        ' "C:\a\b.txt" gives "b.txt". With no backslash, or an empty path, Nothing is returned.
+        ' Grows the suffix from the right, so the first separator found is the last one:
+        ' "C:\a\b.txt" and "/a/b.txt" give "b.txt". With no separator, or an empty path, Nothing
+        ' is returned.
         For i = md To n Step 1
 
             b = Microsoft.VisualBasic.Right(path, i)
 
-            If Mid(b, 1, 1) = "\" Then
+            If Mid(b, 1, 1) = "\" Or Mid(b, 1, 1) = "/" Then
                 b = Microsoft.VisualBasic.Right(path, i - 1)
                 Return b
             End If

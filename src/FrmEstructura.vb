@@ -291,6 +291,8 @@ Public Class FrmEstructura
     End Sub
     Private Sub FrmEstructura_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Yes and No both end the whole application, not just this form. Cancel keeps it open.
+        ' Application.Exit raises Closing again; once answered (ds is Nothing) it is not asked again.
+        If ds Is Nothing Then Exit Sub
         Select Case MessageBox.Show("¿Desea guardar los cambios actuales?", "¿Desea guardar los cambios?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             Case Windows.Forms.DialogResult.Yes
                 Guardar()
