@@ -58,6 +58,7 @@ Public Class ResultadosTests
             Assert.Contains("Rodal (t = 30)", inf.Rt1.Text)
             inf.Close()
         Next
+        f.Close()
     End Sub
 
     <Fact>
