@@ -40,6 +40,7 @@ Partial Class frmInformes
         Me.Rt1.Size = New System.Drawing.Size(640, 480)
         Me.Rt1.TabIndex = 0
         Me.Rt1.Text = ""
+        Me.Rt1.WordWrap = False
         '
         'frmInformes
         '

@@ -1,5 +1,8 @@
 Imports System.Reflection
 
+' The forms under test share Mono's one Windows Forms driver, so test classes run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>Reaches the forms' private handlers and fields, as the designer's Handles clauses do.</summary>
 Module Ayudas
 
