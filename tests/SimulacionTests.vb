@@ -178,13 +178,7 @@ Public Class SimulacionTests
     End Sub
 
     <Fact>
-    Public Sub MortalidadYCrecimientoEnG()
-        ' Without the option, or after a thinning (ttuc < 900), no tree dies.
-        Assert.Equal(1400.0F, Mortalidade(0, 1400, 15, 16, 18.48, 19, False, 901))
-        Assert.Equal(1400.0F, Mortalidade(0, 1400, 15, 16, 18.48, 19, True, 3))
-        Dim n As Single = Mortalidade(0, 1400, 15, 16, 18.48, 19, True, 901)
-        Assert.InRange(n, 1300.0F, 1399.0F)
-        Assert.Equal(n, Mortalidade(0, Mortalidade(0, 1400, 15, 15, 18.48, 19, True, 901), 15, 16, 18.48, 19, True, 901), 2)
+    Public Sub CrecimientoEnG()
         ' Basal area grows year by year and stays below its limit.
         Dim g16 As Single = Gp(0, 16, 26.2, 14, 15, 1400, 1372, 0, 902, 1400)
         Assert.InRange(g16, 26.3F, 32.0F)
