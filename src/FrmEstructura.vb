@@ -136,6 +136,7 @@ Public Class FrmEstructura
         ' At least one stand always remains; a single remaining stand cannot be removed.
         If curMan.Position <> -1 And curMan.Count > 1 Then
             curMan.RemoveAt(curMan.Position)
+            ds.AcceptChanges()
         End If
     End Sub
 

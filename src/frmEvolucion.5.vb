@@ -228,7 +228,7 @@ Partial Public Class frmEvolucion
         frmD.Show()
     End Sub
 
-    Private Sub DataGrid1_CurrentCellChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DataGrid1_CurrentCellChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGrid1.CurrentCellChanged
         ' Selects the whole row whenever the current cell moves.
         DataGrid1.Select(DataGrid1.CurrentRowIndex)
     End Sub
@@ -365,7 +365,7 @@ Partial Public Class frmEvolucion
 
     End Sub
 
-    Private Sub chkMortalidad_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkMortalidad_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMortalidad.CheckedChanged
         If chkMortalidad.Checked Then
             chkMortalidad.ForeColor = Color.Red
         Else

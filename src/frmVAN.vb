@@ -402,7 +402,7 @@ Partial Public Class frmVAN
                 newRow("Cantidad") = TextBox2.Text
                 newRow("Cantidad2") = TextBox2.Text
                 newRow("Ciclico") = CheckBox2.Checked.ToString
-                newRow("Periodo") = ComboBox6.Text
+                newRow("Periodo") = 1
                 newRow("Gasto") = "False"
                 newRow("Relativo") = "False"
                 Ds.Tables("gastos_ingresos").Rows.Add(newRow)

@@ -94,6 +94,17 @@ Public Class PrincipalTests
         Assert.Equal("5", f.cboModelo.SelectedValue)
         Assert.Equal("Quercus robur", f.cboModelo.Text)
 
+        ' A committed stand that is not the last is deleted; the estimates then use the stand shown.
+        Llama(f, "cmdNuevo_Click", Nothing, EventArgs.Empty)
+        Tabla(f).DataSet.AcceptChanges()
+        f.ListBox1.SelectedIndex = 1
+        Llama(f, "cmdEliminar_Click", Nothing, EventArgs.Empty)
+        Dim r As DataRow = Tabla(f).Rows(1)
+        r("Modelo") = "1"
+        f.txtEdad.Text = "20" : f.txtHo.Text = "15" : f.txtN.Text = "1500" : f.txtS.Text = "18"
+        Llama(f, "cmdEstimarG_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(Module1.Gi(1, 20, 15, 1500, 18), CDbl(r("G")), 2)
+
         ' One stand always remains.
         Llama(f, "cmdEliminar_Click", Nothing, EventArgs.Empty)
         Llama(f, "cmdEliminar_Click", Nothing, EventArgs.Empty)

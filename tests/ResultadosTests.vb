@@ -112,8 +112,9 @@ Public Class ResultadosTests
             Assert.Equal("El año final no puede ser inferior al año inicial", f.ErrorProvider1.GetError(f.ComboBox5))
             f.ComboBox5.SelectedIndex = 10 : f.TextBox1.Text = "10"
             Llama(f, "Button1_Click", Nothing, EventArgs.Empty) ' 10 a year, 10 to 11
-            f.TextBox2.Text = "50" : f.ComboBox3.SelectedIndex = 5
+            f.TextBox2.Text = "50" : f.ComboBox3.SelectedIndex = 5 : f.ComboBox6.SelectedIndex = 9 ' final year 10, unused
             Llama(f, "Button4_Click", Nothing, EventArgs.Empty) ' 50 at year 5
+            Assert.Equal(1, CInt(ds.Tables("gastos_ingresos").Select("Gasto = False And Edad = 5")(0)("Periodo"))) ' one year
             f.TrackBar3.Value = 10 : f.TrackBar2.Value = -25
             f.CheckBox3.Checked = False : f.TextBox3.Text = "3"
             Llama(f, "Button5_Click", Nothing, EventArgs.Empty)
