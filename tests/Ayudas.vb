@@ -16,4 +16,12 @@ Module Ayudas
         Return objeto.GetType().GetField(nombre, Todos).GetValue(objeto)
     End Function
 
+    ''' <summary>A project DataSet read through Evolucion.xsd; with plantilla, holding the template's stand.</summary>
+    Function LeeProyecto(Optional ByVal plantilla As Boolean = False) As DataSet
+        Dim ds As New DataSet
+        ds.ReadXmlSchema(AppPath(True) & "Evolucion.xsd")
+        If plantilla Then ds.ReadXml(AppPath(True) & "nuevo.xmlsys")
+        Return ds
+    End Function
+
 End Module

@@ -2,8 +2,7 @@
 Public Class Module2Tests
 
     Private Function Proyecto() As DataSet
-        Dim ds As New DataSet
-        ds.ReadXmlSchema(AppPath(True) & "Evolucion.xsd")
+        Dim ds As DataSet = LeeProyecto()
         Dim e As DataRow = ds.Tables("Evolucion").NewRow
         e("Id_Rodal") = 1 : e("Edad") = 15 : e("Ho") = 14 : e("N") = 1400 : e("G") = 30 : e("S") = 20
         e("Dg") = 16.5 : e("V") = 180 : e("Vt") = 180 : e("P") = 90 : e("C") = 45 : e("filtro") = True

@@ -1,16 +1,9 @@
 ''' <summary>The main window, the start dialog and the stands window (J1 to J5, J9, J10).</summary>
 Public Class PrincipalTests
 
-    Private Shared Function Plantilla() As DataSet
-        Dim ds As New DataSet
-        ds.ReadXmlSchema(AppPath(True) + "Evolucion.xsd")
-        ds.ReadXml(AppPath(True) + "nuevo.xmlsys")
-        Return ds
-    End Function
-
     ''' <summary>Shows a stands window on the template without an MDI parent.</summary>
     Private Shared Function Rodales() As FrmEstructura
-        Dim f As New FrmEstructura(Plantilla())
+        Dim f As New FrmEstructura(LeeProyecto(True))
         f.Show()
         Return f
     End Function

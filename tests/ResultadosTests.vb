@@ -6,8 +6,7 @@ Public Class ResultadosTests
     ''' <summary>A stand (Id_rodal 1, Pinus radiata) thinned at 20 and felled at 30, each cut with
     ''' four diameter classes of 15 to 30 cm.</summary>
     Private Shared Function Simulacion() As DataSet
-        Dim ds As New DataSet
-        ds.ReadXmlSchema(AppPath(True) & "Evolucion.xsd")
+        Dim ds As DataSet = LeeProyecto()
         For Each corta As Integer() In New Integer()() {New Integer() {20, 1200, 300}, New Integer() {30, 900, 900}}
             Dim ev As DataRow = ds.Tables("Evolucion").NewRow
             ev("Id_Rodal") = 1 : ev("Edad") = corta(0) : ev("N") = corta(1) : ev("Ne") = corta(2)
@@ -163,8 +162,7 @@ Public Class ResultadosTests
 
     <Fact>
     Public Sub ActualizaFlujo_PuntualYPeriodicoDescontados()
-        Dim ds As New DataSet
-        ds.ReadXmlSchema(AppPath(True) & "Evolucion.xsd")
+        Dim ds As DataSet = LeeProyecto()
         Dim f As frmVAN = Van(ds, New Object() {10, 100, False, 1, True}, New Object() {3, 100, True, 2, False})
         Dim van10 As Double = Llama(f, "actualiza_Flujo", 10.0)
         Dim filas() As DataRow = ds.Tables("gastos_ingresos").Select("", "Edad")
@@ -176,8 +174,7 @@ Public Class ResultadosTests
 
     <Fact>
     Public Sub CalculaTir_TasaDeVanCeroOError()
-        Dim ds As New DataSet
-        ds.ReadXmlSchema(AppPath(True) & "Evolucion.xsd")
+        Dim ds As DataSet = LeeProyecto()
         Dim f As frmVAN = Van(ds, New Object() {0, 100, False, 1, True}, New Object() {2, 121, False, 1, False})
         Assert.Equal(10.0F, CSng(Llama(f, "Calcula_TIR")), 2)
         Assert.Equal(10.0, CDbl(Campo(f, "Tir")), 2)

@@ -1,12 +1,9 @@
 ''' <summary>The simulation window (jobs J11 to J19) and the model rules it rests on.</summary>
-<Collection("Formularios")>
 Public Class SimulacionTests
 
     ''' <summary>The project template with its one stand set to Pinus radiata, age 15, Ho 14, N 1400 and S, G estimated.</summary>
     Private Shared Function Proyecto() As DataSet
-        Dim ds As New DataSet
-        ds.ReadXmlSchema(AppPath(True) & "Evolucion.xsd")
-        ds.ReadXml(AppPath(True) & "nuevo.xmlsys")
+        Dim ds As DataSet = LeeProyecto(True)
         Dim r As DataRow = ds.Tables("Estructura").Rows(0)
         r("Edad") = 15 : r("Ho") = 14 : r("N") = 1400
         r("S") = Math.Round(Module1.S("0", 14, 15), 2)
