@@ -167,11 +167,11 @@ Public Class FrmEstructura
         End If
 
         ' The age must be at least 10 years before a simulation can start.
-        If CShort(txtEdad.Text) > 9 Then
-            If CSng(txtHo.Text) > 0 Then
-                If CSng(txtS.Text) > 0 Then
-                    If CSng(txtN.Text) > 0 Then
-                        If IsNumeric(txtG.TextLength) And CSng(txtG.Text) > 0 Then
+        If IsNumeric(txtEdad.Text) AndAlso CShort(txtEdad.Text) > 9 Then
+            If IsNumeric(txtHo.Text) AndAlso CSng(txtHo.Text) > 0 Then
+                If IsNumeric(txtS.Text) AndAlso CSng(txtS.Text) > 0 Then
+                    If IsNumeric(txtN.Text) AndAlso CSng(txtN.Text) > 0 Then
+                        If IsNumeric(txtG.Text) AndAlso CSng(txtG.Text) > 0 Then
                             'OK
                         Else
                             ErrorProvider1.SetError(txtG, "G no correcta")
@@ -291,12 +291,14 @@ Public Class FrmEstructura
         End If
     End Sub
     Private Sub FrmEstructura_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        ' Yes and No both end the whole application, not just this form. Cancel keeps it open.
+        ' Yes and No both end the whole application, not just this form. Cancel, or cancelling
+        ' the save dialog after Yes, keeps it open.
         ' Application.Exit raises Closing again; once answered (ds is Nothing) it is not asked again.
         If ds Is Nothing Then Exit Sub
         Select Case MessageBox.Show("¿Desea guardar los cambios actuales?", "¿Desea guardar los cambios?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             Case Windows.Forms.DialogResult.Yes
                 Guardar()
+                If Path = "" Then e.Cancel = True : Exit Sub
                 ds = Nothing
                 Application.Exit()
             Case Windows.Forms.DialogResult.No

@@ -103,12 +103,14 @@ Public Class FrmPrincipal
         Dim f As New frmPlantillas
         f.Nuevo()
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
         Dim f As New frmPlantillas
         f.Abrir()
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
@@ -116,6 +118,7 @@ Public Class FrmPrincipal
         f.Text = "Acerca de..."
         f.Size = New System.Drawing.Size(920, 624)
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
@@ -138,7 +141,7 @@ Public Class FrmPrincipal
         If Environment.GetCommandLineArgs.Length > 1 Then
             ' Only the last six characters are compared, case-sensitively. A path ending in
             ' "cortas" opens the template editor, and any other path is opened as a project.
-            If Environment.GetCommandLineArgs(1).Substring(Environment.GetCommandLineArgs(1).Length - 6) = "cortas" Then
+            If Environment.GetCommandLineArgs(1).EndsWith("cortas") Then
                 Dim f As New frmPlantillas()
                 f.Abrir(Environment.GetCommandLineArgs(1))
                 ' The schema is read first so that ReadXml fills its tables instead of inferring
@@ -146,6 +149,7 @@ Public Class FrmPrincipal
                 ds.ReadXmlSchema(AppPath(True) + "Evolucion.xsd")
                 ds.ReadXml(AppPath(True) + "nuevo.xmlsys")
                 f.ShowDialog()
+                f.Dispose()
             Else
                 dir = New FrmEstructura(New DataSet)
                 dir.MdiParent = Me
@@ -170,6 +174,7 @@ Public Class FrmPrincipal
             If f.Abrir Then
                 MenuItem3_Click(Me, Nothing)
             End If
+            f.Dispose()
         End If
 
     End Sub

@@ -520,7 +520,7 @@ Module Module2
         Next x
 
         ' Cabecera D
-        rtf2 = rtf2 + "\cellx8000\pard\intbl\lang2057\f1\fs16\b DESTINO\cell dx\cell Lt\cell Nt\cell Vx\cell Vx%\cell Pu\cell Pt\b0"
+        rtf2 = rtf2 + "\cellx8000\pard\intbl\lang2057\f1\fs16\b DESTINO\cell dx\cell Lt\cell Nt\cell Vx\cell Vx%\cell Pu\cell Pt\cell\b0"
         rtf2 = rtf2 + "\row\trowd\trgaph108\trleft-108\trbrdrl\brdrs\brdrw10 \trbrdrt\brdrs\brdrw10 \trbrdrr\brdrs\brdrw10 " & _
          "\trbrdrb\brdrs\brdrw10 \trpaddl108\trpaddr108\trpaddfl3\trpaddfr3"
         rtf2 = rtf2 & "\clbrdrl\brdrw10\brdrs\clbrdrt\brdrw10\brdrs\clbrdrr\brdrw10\brdrs\clbrdrb\brdrw10\brdrs "

@@ -380,15 +380,15 @@ Public Class frmCP
 
             Me.Close()
             Informe.Show()
-            nombreD = txtDesenrrolloPrecio.Text
+            nombreD = txtDesenrrolloNombre.Text
             DmD = txtDesenrrolloDM.Text
             LtD = txtDesenrrolloLT.Text
             PuD = txtDesenrrolloPrecio.Text
-            nombreS = txtSierraPrecio.Text
+            nombreS = txtSierraNombre.Text
             DmS = txtSierraDM.Text
             LtS = txtSierraLT.Text
             PuS = txtSierraPrecio.Text
-            nombreT = txtTrituracionPrecio.Text
+            nombreT = txtTrituracionNombre.Text
             DmT = txtTrituracionDM.Text
             LtT = txtTrituracionLT.Text
             PuT = txtTrituracionPrecio.Text
@@ -409,15 +409,15 @@ Public Class frmCP
         Dim temp As Integer
 
         Try
-            nombreD = txtDesenrrolloPrecio.Text
+            nombreD = txtDesenrrolloNombre.Text
             DmD = txtDesenrrolloDM.Text
             LtD = txtDesenrrolloLT.Text
             PuD = txtDesenrrolloPrecio.Text
-            nombreS = txtSierraPrecio.Text
+            nombreS = txtSierraNombre.Text
             DmS = txtSierraDM.Text
             LtS = txtSierraLT.Text
             PuS = txtSierraPrecio.Text
-            nombreT = txtTrituracionPrecio.Text
+            nombreT = txtTrituracionNombre.Text
             DmT = txtTrituracionDM.Text
             LtT = txtTrituracionLT.Text
             PuT = txtTrituracionPrecio.Text

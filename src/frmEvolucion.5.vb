@@ -79,8 +79,8 @@ Partial Public Class frmEvolucion
             Case "clara"
                 PanelClara.Visible = True
                 chkClara.Checked = True
-                Label7.Text = tbCB.Value & "%"
-                Label8.Text = tbCS.Value & "%"
+                Label7.Text = Format(Int(tbCB.Value) / 200, "#00.0%")
+                Label8.Text = Format(Int(tbCS.Value) / 200, "#00.0%")
             Case "filtro"
                 PanelFiltro.Visible = True
                 chkFiltroMarcar.Checked = True

@@ -81,8 +81,7 @@ Friend Class frmGraphs
 
             Dim myCurve As ZedGraph.LineItem
 
-            ' Any variable other than Cc, Cm or N is drawn in red and ends the loop. Variables
-            ' checked after it are not plotted.
+            ' Any variable other than Cc, Cm or N is drawn in red.
             If nombre = "Cc" Then
                 myCurve = pane.AddCurve(nombre, ListaPuntos, Color.Green, ZedGraph.SymbolType.Default)
             ElseIf nombre = "Cm" Then
@@ -93,7 +92,6 @@ Friend Class frmGraphs
                 ' An N curve moves the label block from 0.13 to 0.73 on the X scale.
                 pos = 0.73F
             Else : myCurve = pane.AddCurve(nombre, ListaPuntos, Color.Red, ZedGraph.SymbolType.Default)
-                Exit For
             End If
         Next
 

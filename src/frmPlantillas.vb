@@ -78,8 +78,8 @@ Public Class frmPlantillas
         ' An empty result leaves the condition unchanged, so this dialog never clears it.
         If dlg.Str.Length > 0 Then
             If Me.curMan.Position <> -1 Then
-                Me.dP.Tables("Intervenciones").Rows(Me.curMan.Position)("Condicion") = dlg.Str
-                Me.dP.Tables("Intervenciones").Rows(Me.curMan.Position).EndEdit()
+                Me.dataview1(Me.curMan.Position)("Condicion") = dlg.Str
+                Me.dataview1(Me.curMan.Position).EndEdit()
             End If
         End If
 
@@ -92,7 +92,7 @@ Public Class frmPlantillas
             Me.RadioButton1.Checked = True
             If Me.ListBox1.Items.Count > 0 Then
                 Me.curMan.Position = Me.ListBox1.SelectedIndex
-                If Me.dP.Tables("Intervenciones").Rows(Me.curMan.Position)("Infinita") Then
+                If Me.dataview1(Me.curMan.Position)("Infinita") Then
                     Me.RadioButton2.Checked = True
                 Else
                     Me.RadioButton1.Checked = True
@@ -147,9 +147,8 @@ Public Class frmPlantillas
 
     Public Sub Guardar()
 
-        ' The dataset is marked unchanged here even if the save dialog is then cancelled, so
-        ' HasChanges is False on close.
-        Me.dP.AcceptChanges()
+        ' The dataset is marked unchanged only once written, so a cancelled save dialog leaves
+        ' HasChanges True on close.
         ' si no es nuevo
 
 
@@ -205,7 +204,7 @@ Public Class frmPlantillas
             Else
                 ' Both boxes check the sum, so either can flag it: 60 + 50 = 110 is rejected, 60 +
                 ' 40 = 100 is accepted.
-                If System.Convert.ToInt16(Me.txtCB.Text) + System.Convert.ToInt16(Me.txtCS.Text) > 100 Then
+                If CType(Me.txtCB.Text, Double) + CType(Me.txtCS.Text, Double) > 100 Then
                     Me.ErrorProvider1.SetError(Me.txtCB, "La suma del porcentaje de clara por lo bajo y clara sistemática no debe ser superior a 100")
                     e.Cancel = True
                 End If
@@ -226,7 +225,7 @@ Public Class frmPlantillas
                 e.Cancel = True
 
             Else
-                If System.Convert.ToInt16(Me.txtCB.Text) + System.Convert.ToInt16(Me.txtCS.Text) > 100 Then
+                If CType(Me.txtCB.Text, Double) + CType(Me.txtCS.Text, Double) > 100 Then
                     Me.ErrorProvider1.SetError(Me.txtCS, "La suma del porcentaje de clara por lo bajo y clara sistemática no debe ser superior a 100")
                     e.Cancel = True
                 End If
@@ -239,13 +238,14 @@ Public Class frmPlantillas
     End Sub
 
     Private Sub frmPlantillas_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        ' Yes saves, No discards, Cancel keeps the form open.
+        ' Yes saves, No discards, Cancel (or cancelling the save dialog) keeps the form open.
         If Me.dP.HasChanges() Then
             Dim res As DialogResult = MessageBox.Show("¿Desea guardar los cambios actuales?", "¿Desea guardar los cambios?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
 
             Select Case res
                 Case DialogResult.Yes
                     Me.Guardar()
+                    If Me.dP.HasChanges() Then e.Cancel = True : Exit Sub
                     dP = Nothing
                 Case DialogResult.No
                     dP = Nothing
@@ -269,9 +269,9 @@ Public Class frmPlantillas
 
 
             If Me.RadioButton1.Checked Then
-                Me.dP.Tables("Intervenciones").Rows(Me.curMan.Position)("Infinita") = False
+                Me.dataview1(Me.curMan.Position)("Infinita") = False
             Else
-                Me.dP.Tables("Intervenciones").Rows(Me.curMan.Position)("Infinita") = True
+                Me.dataview1(Me.curMan.Position)("Infinita") = True
 
             End If
         End If
@@ -285,9 +285,9 @@ Public Class frmPlantillas
 
 
             If Me.RadioButton2.Checked Then
-                Me.dP.Tables("Intervenciones").Rows(Me.curMan.Position)("Infinita") = True
+                Me.dataview1(Me.curMan.Position)("Infinita") = True
             Else
-                Me.dP.Tables("Intervenciones").Rows(Me.curMan.Position)("Infinita") = False
+                Me.dataview1(Me.curMan.Position)("Infinita") = False
 
             End If
         End If

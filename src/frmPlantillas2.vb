@@ -24,7 +24,8 @@ Public Class frmPlantillas2
 
     Private Sub cmdMete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMete.Click
         Dim Condicion As String
-        ' The value goes into the text unquoted, so it must be numeric.
+        ' The value goes into the text unquoted, so it must be numeric; it is written as the
+        ' filter reads numbers, with a point for decimals and no group separators.
         If cboVariable.Text = "" Or cboCondicion.Text = "" Or Not IsNumeric(txtValor.Text) Then
             MsgBox("Condición no definida", MsgBoxStyle.Critical, "Error de definición")
             Exit Sub
@@ -34,7 +35,7 @@ Public Class frmPlantillas2
         ' The labels t and IS map to the fields Edad and S in the filter.
         If Variable = "t" Then Variable = "Edad"
         If Variable = "IS" Then Variable = "S"
-        Condicion = Variable + " " + cboCondicion.Text + " " + txtValor.Text
+        Condicion = Variable + " " + cboCondicion.Text + " " + CDbl(txtValor.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
         If Condicion.Length > 0 Then lstCondicion.Items.Add(Condicion)
     End Sub
 

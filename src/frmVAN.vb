@@ -101,7 +101,7 @@ Partial Public Class frmVAN
         dataview3.Sort = "Edad Asc"
         dataview3.AllowNew = False
         dataview3.AllowDelete = True
-        DataGrid3.DataSource = dataview4
+        DataGrid3.DataSource = dataview3
 
         dataview5.Table = Ds.Tables("ingresos_madereros")
         dataview5.RowFilter = "Id_rodal = " & id.ToString

@@ -39,6 +39,12 @@ Public Class PlantillasTests
         Assert.False(CBool(r("Infinita")))
         Assert.Equal("Edad > 20 OR N > 800", r("Condicion"))
         IO.File.Delete(ruta)
+        ' Once saved, a deleted cut stays in the table's rows; the choice goes to the cut shown.
+        Cortas(g).AcceptChanges() ' as Guardar leaves it
+        Llama(g, "cmdDel_Click", Nothing, EventArgs.Empty)
+        g.RadioButton2.Checked = True
+        Llama(g, "RadioButton2_Click", Nothing, EventArgs.Empty)
+        Assert.True(CBool(Cortas(g).Select("Tipo = 'Clara 2'")(0)("Infinita")))
 
         ' One cut always remains.
         Llama(f, "cmdDel_Click", Nothing, EventArgs.Empty)
@@ -61,6 +67,7 @@ Public Class PlantillasTests
         Dim f As frmPlantillas = Editor()
         Assert.Equal("", Valida(f, "60", "40"))
         Assert.Equal("", Valida(f, "0", "100"))
+        Assert.Equal("", Valida(f, "12.5", "40"))
         Assert.Equal("Valor incorrecto", Valida(f, "150", "0"))
         Assert.Equal("Valor incorrecto", Valida(f, "-1", "0"))
         Assert.Equal("Lo que ha introducido no es un número", Valida(f, "abc", "0"))
@@ -94,6 +101,17 @@ Public Class PlantillasTests
         Assert.Equal("Edad > 20", g.lstCondicion.Items(0))
         Assert.Equal("S <= 18", g.lstCondicion.Items(1))
         Assert.True(g.rbtO.Checked)
+
+        ' A value typed with a decimal comma goes into the filter with a point.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            f.txtValor.Text = "12,5"
+            Llama(f, "cmdMete_Click", Nothing, EventArgs.Empty)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.Equal("S <= 12.5", f.lstCondicion.Items(2))
     End Sub
 
     <Fact>

@@ -85,10 +85,17 @@ Public Class ResultadosTests
             Assert.NotNull(Informe("Chapa"))
             Informe("Chapa").Close()
             Dim g As New frmCP
-            g.dataDs(ds) : g.FijaModelo(0) : g.Show()
+            g.dataDs(ds) : g.FijaModelo(0)
+            g.Coge_Id(New ArrayList(New Object() {1}), New ArrayList(New Object() {20}), "Rodal", 0, True)
+            g.Show()
             Assert.Equal("Chapa", g.txtDesenrrolloNombre.Text)
             Assert.Equal("30", g.txtSierraPrecio.Text)
-            g.CheckBox2.Checked = False : g.Close()
+            ' The link's report names the destinations.
+            g.CheckBox2.Checked = False
+            Llama(g, "LinkLabel7_LinkClicked", Nothing, Nothing)
+            Dim texto As String = Informe("DESTINO").Rt1.Text
+            Informe("DESTINO").Close()
+            Assert.Contains("Chapa", texto)
         Finally
             File.WriteAllText(datos, copia)
         End Try
@@ -117,6 +124,7 @@ Public Class ResultadosTests
             f.TrackBar3.Value = 10 : f.TrackBar2.Value = -25
             f.CheckBox3.Checked = False : f.TextBox3.Text = "3"
             Llama(f, "Button5_Click", Nothing, EventArgs.Empty)
+            Assert.Same(Campo(f, "dataview3"), f.DataGrid3.DataSource) ' the timber income rows
             Dim esperado As Double = -110 - 11 / 1.03 ^ 10 - 11 / 1.03 ^ 11 + 50 / 1.03 ^ 5 + 300 / 1.03 ^ 20 + 300 / 1.03 ^ 30
             Assert.Equal(Math.Round(esperado), CDbl(f.TextBox4.Text))
             Assert.Equal(0.0, CType(Llama(f, "actualiza_Flujo", CDbl(f.TextBox5.Text)), Double), 0)

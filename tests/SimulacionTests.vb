@@ -50,7 +50,16 @@ Public Class SimulacionTests
         Llama(est, "btnIniciaSimulacion_Click", Nothing, EventArgs.Empty)
         Assert.Equal("Edad no correcta", CType(Campo(est, "_ErrorProvider1"), ErrorProvider).GetError(est.txtEdad))
         Assert.Empty(Application.OpenForms.OfType(Of frmEvolucion)().Where(Function(f) f.Visible))
+        ' A value missing from the project file leaves its box empty.
+        rodal("Edad") = DBNull.Value
+        Llama(est, "btnIniciaSimulacion_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("Edad no correcta", CType(Campo(est, "_ErrorProvider1"), ErrorProvider).GetError(est.txtEdad))
         rodal("Edad") = 15
+        Dim g As Object = rodal("G")
+        rodal("G") = DBNull.Value
+        Llama(est, "btnIniciaSimulacion_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("G no correcta", CType(Campo(est, "_ErrorProvider1"), ErrorProvider).GetError(est.txtG))
+        rodal("G") = g
         Llama(est, "btnIniciaSimulacion_Click", Nothing, EventArgs.Empty)
         Dim evo As frmEvolucion = Application.OpenForms.OfType(Of frmEvolucion)().Last()
         Assert.Equal(15, Filas(evo)(0)("Edad"))
@@ -159,15 +168,16 @@ Public Class SimulacionTests
     End Sub
 
     <Fact>
-    Public Sub J19_GraficaDeDosVariablesFrenteALaEdad()
+    Public Sub J19_GraficaDeCadaVariableFrenteALaEdad()
         Dim f As frmEvolucion = Simulacion()
         Llama(f, "linkLabel2_LinkClicked", Nothing, Nothing)
         f.CheckedListBox1.SetItemChecked(f.CheckedListBox1.Items.IndexOf("N"), True)
         f.CheckedListBox1.SetItemChecked(f.CheckedListBox1.Items.IndexOf("V"), True)
+        f.CheckedListBox1.SetItemChecked(f.CheckedListBox1.Items.IndexOf("Vt"), True)
         Llama(f, "LinkLabel12_LinkClicked_1", Nothing, Nothing)
         Dim g As frmGraphs = Application.OpenForms.OfType(Of frmGraphs)().Last()
         Dim curvas = g.ZedGraphControl1.GraphPane.CurveList
-        Assert.Equal({"N", "V"}, curvas.Select(Function(c) c.Label.Text).ToArray())
+        Assert.Equal({"N", "V", "Vt"}, curvas.Select(Function(c) c.Label.Text).ToArray())
         Assert.Equal(6, curvas(1).Points.Count)
         Assert.Equal(20.0, curvas(1).Points(5).X)
         Assert.Equal(CDbl(Filas(f)(5)("V")), curvas(1).Points(5).Y, 3)
