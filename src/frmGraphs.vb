@@ -28,8 +28,8 @@ Friend Class frmGraphs
         Dim contvar As Int16 = 0
         Dim Referencia As Boolean = False
         Dim numCurvas As Int16 = 0
-        ' Text positions use the X and Y axis scale units, so the label block moves with the data
-        ' range.
+        ' Text positions are fractions of the chart area, so the label block stays in place
+        ' whatever the data range.
         Dim pos As Single = 0.13F
         For Each variable As Object In MatrizVariables
 
@@ -89,7 +89,7 @@ Friend Class frmGraphs
 
             ElseIf nombre = "N" Then
                 myCurve = pane.AddCurve(nombre, ListaPuntos, Color.Red, ZedGraph.SymbolType.Default)
-                ' An N curve moves the label block from 0.13 to 0.73 on the X scale.
+                ' An N curve moves the label block from 0.13 to 0.73 across the chart.
                 pos = 0.73F
             Else : myCurve = pane.AddCurve(nombre, ListaPuntos, Color.Red, ZedGraph.SymbolType.Default)
             End If
@@ -97,7 +97,7 @@ Friend Class frmGraphs
 
         ' The labels sit one above another at Y from 0.15 to 0.24. This first one is shifted 0.01
         ' to the left.
-        Dim text0 As New ZedGraph.TextObj("GesMO© 2.1", pos - 0.01, 0.15F, ZedGraph.CoordType.AxisXYScale)
+        Dim text0 As New ZedGraph.TextObj("GesMO© 2.1", pos - 0.01, 0.15F, ZedGraph.CoordType.ChartFraction)
 
         ' AlignH as H coordinate in frame rect, AlignV as V coordinate in tic rect
         text0.Location.AlignH = ZedGraph.AlignH.Left
@@ -111,7 +111,7 @@ Friend Class frmGraphs
         pane.GraphObjList.Add(text0)
 
         ' Add protected text
-        Dim text1 As New ZedGraph.TextObj("©2008 Northfield Forest Institute", pos, 0.17F, ZedGraph.CoordType.AxisXYScale)
+        Dim text1 As New ZedGraph.TextObj("©2008 Northfield Forest Institute", pos, 0.17F, ZedGraph.CoordType.ChartFraction)
 
         ' AlignH as H coordinate in frame rect, AlignV as V coordinate in tic rect
         text1.Location.AlignH = ZedGraph.AlignH.Left
@@ -125,7 +125,7 @@ Friend Class frmGraphs
 
         pane.GraphObjList.Add(text1)
 
-        Dim t As New ZedGraph.TextObj("Fecha: " & Common.MonthShort(), pos, 0.2F, ZedGraph.CoordType.AxisXYScale)
+        Dim t As New ZedGraph.TextObj("Fecha: " & Common.MonthShort(), pos, 0.2F, ZedGraph.CoordType.ChartFraction)
 
         ' AlignH as H coordinate in frame rect, AlignV as V coordinate in tic rect
         t.Location.AlignH = ZedGraph.AlignH.Left
@@ -139,7 +139,7 @@ Friend Class frmGraphs
 
         pane.GraphObjList.Add(t)
 
-        Dim ot As New ZedGraph.TextObj("Modelo: " & StrModelo(modelo), pos, 0.22F, ZedGraph.CoordType.AxisXYScale)
+        Dim ot As New ZedGraph.TextObj("Modelo: " & StrModelo(modelo), pos, 0.22F, ZedGraph.CoordType.ChartFraction)
 
         ' AlignH as H coordinate in frame rect, AlignV as V coordinate in tic rect
         ot.Location.AlignH = ZedGraph.AlignH.Left
@@ -154,7 +154,7 @@ Friend Class frmGraphs
 
         ' Mid from character 9 drops the "Gráfica:" prefix but keeps the space. For example,
         ' "Gráfica: R1" gives " R1".
-        Dim ct As New ZedGraph.TextObj("Rodal: " & Mid(Me.Text, 9), pos, 0.24F, ZedGraph.CoordType.AxisXYScale)
+        Dim ct As New ZedGraph.TextObj("Rodal: " & Mid(Me.Text, 9), pos, 0.24F, ZedGraph.CoordType.ChartFraction)
 
         ' AlignH as H coordinate in frame rect, AlignV as V coordinate in tic rect
         ct.Location.AlignH = ZedGraph.AlignH.Left
