@@ -46,19 +46,20 @@ Public Class SimulacionTests
         est.MdiParent = principal
         est.Show()
         Dim rodal As DataRow = CType(Campo(est, "ds"), DataSet).Tables("Estructura").Rows(0)
+        Dim errores As ErrorProvider = Campo(est, "_ErrorProvider1")
         rodal("Edad") = 9
         Llama(est, "btnIniciaSimulacion_Click", Nothing, EventArgs.Empty)
-        Assert.Equal("Edad no correcta", CType(Campo(est, "_ErrorProvider1"), ErrorProvider).GetError(est.txtEdad))
+        Assert.Equal("Edad no correcta", errores.GetError(est.txtEdad))
         Assert.Empty(Application.OpenForms.OfType(Of frmEvolucion)().Where(Function(f) f.Visible))
         ' A value missing from the project file leaves its box empty.
         rodal("Edad") = DBNull.Value
         Llama(est, "btnIniciaSimulacion_Click", Nothing, EventArgs.Empty)
-        Assert.Equal("Edad no correcta", CType(Campo(est, "_ErrorProvider1"), ErrorProvider).GetError(est.txtEdad))
+        Assert.Equal("Edad no correcta", errores.GetError(est.txtEdad))
         rodal("Edad") = 15
         Dim g As Object = rodal("G")
         rodal("G") = DBNull.Value
         Llama(est, "btnIniciaSimulacion_Click", Nothing, EventArgs.Empty)
-        Assert.Equal("G no correcta", CType(Campo(est, "_ErrorProvider1"), ErrorProvider).GetError(est.txtG))
+        Assert.Equal("G no correcta", errores.GetError(est.txtG))
         rodal("G") = g
         Llama(est, "btnIniciaSimulacion_Click", Nothing, EventArgs.Empty)
         Dim evo As frmEvolucion = Application.OpenForms.OfType(Of frmEvolucion)().Last()
