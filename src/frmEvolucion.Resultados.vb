@@ -1,6 +1,3 @@
-Imports RTBExVB
-Imports ZedGraph
-
 Partial Public Class frmEvolucion
     Inherits System.Windows.Forms.Form
 

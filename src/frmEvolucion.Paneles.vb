@@ -3,9 +3,6 @@ Partial Public Class frmEvolucion
 
     Dim dataview1 As New DataView
 
-    Friend WithEvents Panel3 As System.Windows.Forms.Panel
-    Friend WithEvents chkClara As System.Windows.Forms.CheckBox
-
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim frmInf As New frmInformes
         ' The title is embedded in RTF, so its escape sequence must stay as written.
@@ -263,11 +260,11 @@ Partial Public Class frmEvolucion
         Dim Edad As Integer
         Dim h As Single
         Dim cd As Single
-        Dim Nt As Single
-        Dim Gt As Single
-        Dim Ht As Single
-        Dim v As Single
-        Dim C As Single
+        Dim Vsuma As Single
+        Dim Vdcsuma As Single
+        Dim Nsuma As Single
+        Dim Gsuma As Single
+        Dim HNsuma As Single
 
         fila = dvEvolucion.Count - 1
 
@@ -290,19 +287,17 @@ Partial Public Class frmEvolucion
             row.Item("h") = h
             row.Item("Vu") = TarifaV(modelo, cd, h)
 
-            ' The accumulators are named unlike what they hold: Nt sums V, Gt sums Vdc, Ht sums N,
-            ' v sums G, and C sums h * N.
-            Nt += row.Item("V")
-            Gt += row.Item("Vdc")
-            Ht += row.Item("N")
-            v += row.Item("G")
-            C += row.Item("h") * row.Item("N")
+            Vsuma += row.Item("V")
+            Vdcsuma += row.Item("Vdc")
+            Nsuma += row.Item("N")
+            Gsuma += row.Item("G")
+            HNsuma += row.Item("h") * row.Item("N")
         Next
 
 
         For Each row In dvd
-            ' N-weighted mean height: C / Ht.
-            Dim DGr As Object = C / Ht
+            ' N-weighted mean height.
+            Dim Hm As Object = HNsuma / Nsuma
 
             cd = row.Item("CD")
             h = row.Item("h")
@@ -310,11 +305,11 @@ Partial Public Class frmEvolucion
             ' This loop needs every class height and the totals from the first loop, so it cannot
             ' be merged into it.
             row.Item("Umadera") = Bmadera(modelo, cd, h)
-            row.Item("Ucorteza") = Bcorteza(modelo, cd, v, h)
+            row.Item("Ucorteza") = Bcorteza(modelo, cd, Gsuma, h)
             row.Item("Urgruesas") = Brgruesas(modelo, cd, h)
             row.Item("Urfinas") = Brfinas(modelo, cd, h)
             row.Item("Uramillos") = Bramillos(modelo, cd, h)
-            row.Item("Uaciculas") = Baciculas(modelo, cd, DGr, h)
+            row.Item("Uaciculas") = Baciculas(modelo, cd, Hm, h)
 
             row.Item("CUmadera") = Cmadera(modelo)
             row.Item("CUcorteza") = Ccorteza(modelo)
@@ -332,9 +327,9 @@ Partial Public Class frmEvolucion
             CDtotal += row.Item("CDtotal")
         Next
 
-        dvEvolucion(fila)("V") = Nt
-        dvEvolucion(fila)("Vdc") = Gt
-        dvEvolucion(fila)("Ve") = Nt - Gt
+        dvEvolucion(fila)("V") = Vsuma
+        dvEvolucion(fila)("Vdc") = Vdcsuma
+        dvEvolucion(fila)("Ve") = Vsuma - Vdcsuma
         dvEvolucion(fila)("P") = Btotal
         dvEvolucion(fila)("Pe") = Dtotal
         dvEvolucion(fila)("Pdc") = Btotal - Dtotal
