@@ -1,4 +1,4 @@
-''' <summary>The silvicultural scheme editor (J23) and its condition builder (J24).</summary>
+''' <summary>The silvicultural scheme editor and its condition builder.</summary>
 Public Class PlantillasTests
 
     Private Shared Function Editor() As frmPlantillas
@@ -13,7 +13,7 @@ Public Class PlantillasTests
     End Function
 
     <Fact>
-    Public Sub J23_CortasAnadidasGuardadasYReabiertas()
+    Public Sub CortasAnadidasGuardadasYReabiertas()
         Dim f As frmPlantillas = Editor()
         Llama(f, "cmdAdd_Click", Nothing, EventArgs.Empty)
         Assert.Equal(2, f.ListBox1.Items.Count)
@@ -26,7 +26,7 @@ Public Class PlantillasTests
         Llama(f, "RadioButton1_Click", Nothing, EventArgs.Empty)
         Assert.False(CBool(t.Rows(1)("Infinita")))
 
-        ' As Guardar writes it, then Editar (or a "cortas" argument, J5) reads it.
+        ' As Guardar writes it, then Editar (or a "cortas" argument) reads it.
         Dim ruta As String = IO.Path.Combine(IO.Path.GetTempPath(), "prueba_j23.cortas")
         CType(Campo(f, "dP"), DataSet).WriteXml(ruta, XmlWriteMode.WriteSchema)
         Dim g As New frmPlantillas()
@@ -80,7 +80,7 @@ Public Class PlantillasTests
     End Sub
 
     <Fact>
-    Public Sub J24_LasCondicionesSeUnenYVuelvenASepararse()
+    Public Sub LasCondicionesSeUnenYVuelvenASepararse()
         Dim f As New frmPlantillas2()
         f.cboVariable.SelectedItem = "t"
         f.cboCondicion.SelectedItem = ">"

@@ -1,4 +1,4 @@
-''' <summary>The main window, the start dialog and the stands window (J1 to J5, J9, J10).</summary>
+''' <summary>The main window, the start dialog and the stands window.</summary>
 Public Class PrincipalTests
 
     ''' <summary>Shows a stands window on the template without an MDI parent.</summary>
@@ -13,7 +13,7 @@ Public Class PrincipalTests
     End Function
 
     <Fact>
-    Public Sub J1_ElDialogoDeInicioDiceQueEligioElUsuario()
+    Public Sub ElDialogoDeInicioDiceQueEligioElUsuario()
         Dim nuevo As New frmAcercaDe()
         nuevo.Show()
         Llama(nuevo, "cmdNuevo_Click", Nothing, EventArgs.Empty)
@@ -30,7 +30,7 @@ Public Class PrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J2_NuevoAbreLaPlantillaEnUnaVentanaDeRodales()
+    Public Sub NuevoAbreLaPlantillaEnUnaVentanaDeRodales()
         Dim p As New FrmPrincipal()
         Dim ds As DataSet = Campo(p, "ds")
         ds.ReadXmlSchema(AppPath(True) + "Evolucion.xsd")
@@ -45,7 +45,7 @@ Public Class PrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J3_J4_J5_UnProyectoGuardadoSeAbreConSusRodalesYSuSimulacion()
+    Public Sub UnProyectoGuardadoSeAbreConSusRodalesYSuSimulacion()
         Dim ruta As String = IO.Path.Combine(IO.Path.GetTempPath(), "prueba_j3.gesmo")
         Dim f As New FrmEstructura(New DataSet)
         f.Nuevo()
@@ -60,7 +60,7 @@ Public Class PrincipalTests
         f.GetType().GetField("Path", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, ruta)
         f.Guardar()
 
-        ' The command-line path (J5) reads the file back.
+        ' The command-line path reads the file back.
         Dim g As New FrmEstructura(New DataSet)
         g.NuevoPath(ruta)
         Dim leido As DataSet = Campo(g, "ds")
@@ -72,7 +72,7 @@ Public Class PrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J9_AnadirCambiarModeloYEliminarRodales()
+    Public Sub AnadirCambiarModeloYEliminarRodales()
         Dim f As FrmEstructura = Rodales()
         Llama(f, "cmdNuevo_Click", Nothing, EventArgs.Empty)
         Assert.Equal(2, Tabla(f).Rows.Count)
@@ -107,7 +107,7 @@ Public Class PrincipalTests
     End Sub
 
     <Fact>
-    Public Sub J10_EstimacionesConElModeloDelRodal()
+    Public Sub EstimacionesConElModeloDelRodal()
         Dim f As FrmEstructura = Rodales()
         Dim r As DataRow = Tabla(f).Rows(0)
         ' The values go into the row, as the bound boxes push them when the user leaves them.

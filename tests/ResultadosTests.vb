@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>The results windows (J20-J22) and the rules they rest on.</summary>
+''' <summary>The results windows and the rules they rest on.</summary>
 Public Class ResultadosTests
 
     ''' <summary>A stand (Id_rodal 1, Pinus radiata) thinned at 20 and felled at 30, each cut with
@@ -43,7 +43,7 @@ Public Class ResultadosTests
     End Function
 
     <Fact>
-    Public Sub J20_DistribucionYSusTresInformes()
+    Public Sub DistribucionYSusTresInformes()
         Dim f As New frmDesagregacion
         f.dataDs(Simulacion()) : f.coge_Modelo(0) : f.Coge_Id(2)
         f.Text = "Distribución diamétrica: Rodal (t = 30)"
@@ -61,7 +61,7 @@ Public Class ResultadosTests
     End Sub
 
     <Fact>
-    Public Sub J21_ClasificaGuardaYVuelveAVerLosDestinos()
+    Public Sub ClasificaGuardaYVuelveAVerLosDestinos()
         Dim datos As String = AppPath(True) & "Data1.xml", copia As String = File.ReadAllText(datos)
         Try
             Dim ds As DataSet = Simulacion()
@@ -102,7 +102,7 @@ Public Class ResultadosTests
     End Sub
 
     <Fact>
-    Public Sub J22_GastosIngresosSensibilidadVanYTir()
+    Public Sub GastosIngresosSensibilidadVanYTir()
         Dim datos As String = AppPath(True) & "Data1.xml", copia As String = File.ReadAllText(datos)
         Try
             Dim ds As DataSet = Simulacion()

@@ -1,4 +1,4 @@
-''' <summary>The simulation window (jobs J11 to J19) and the model rules it rests on.</summary>
+''' <summary>The simulation window and the model rules it rests on.</summary>
 Public Class SimulacionTests
 
     ''' <summary>The project template with its one stand set to Pinus radiata, age 15, Ho 14, N 1400 and S, G estimated.</summary>
@@ -39,7 +39,7 @@ Public Class SimulacionTests
     End Function
 
     <Fact>
-    Public Sub J11_IniciarSimulacionCompruebaDatosYAbreLaVentana()
+    Public Sub IniciarSimulacionCompruebaDatosYAbreLaVentana()
         Dim principal As New Form With {.IsMdiContainer = True}
         principal.Show()
         Dim est As New FrmEstructura(Proyecto())
@@ -69,7 +69,7 @@ Public Class SimulacionTests
     End Sub
 
     <Fact>
-    Public Sub J12_PrimeraFilaConSusClasesYTotales()
+    Public Sub PrimeraFilaConSusClasesYTotales()
         Dim f As frmEvolucion = Simulacion()
         Dim fila As DataRowView = Filas(f)(0)
         Dim clases As DataRow() = ClasesDe(f, fila)
@@ -86,7 +86,7 @@ Public Class SimulacionTests
     End Sub
 
     <Fact>
-    Public Sub J13_ProyectarDeshacerMortalidadYBorrar()
+    Public Sub ProyectarDeshacerMortalidadYBorrar()
         Dim f As frmEvolucion = Simulacion()
         f.chkMortalidad.Checked = True
         Llama(f, "linkLabel1_LinkClicked", Nothing, Nothing)
@@ -111,7 +111,7 @@ Public Class SimulacionTests
     End Sub
 
     <Fact>
-    Public Sub J14_ClaraEnFuncionDeNYDeGYCortaFinal()
+    Public Sub ClaraEnFuncionDeNYDeGYCortaFinal()
         Dim f As frmEvolucion = Simulacion()
         f.tbCS.Value = 40 : f.tbCB.Value = 20   ' 20 % uniform and 10 % from below
         Llama(f, "LinkLabel4_LinkClicked", Nothing, Nothing)
@@ -143,7 +143,7 @@ Public Class SimulacionTests
     End Sub
 
     <Fact>
-    Public Sub J16_FiltroMuestraSoloLasFilasMarcadas()
+    Public Sub FiltroMuestraSoloLasFilasMarcadas()
         Dim f As frmEvolucion = Simulacion()
         Llama(f, "linkLabel2_LinkClicked", Nothing, Nothing)
         f.chkFiltro.Checked = True
@@ -154,7 +154,7 @@ Public Class SimulacionTests
     End Sub
 
     <Fact>
-    Public Sub J17_LeyendaSeMuestraYSeOculta()
+    Public Sub LeyendaSeMuestraYSeOculta()
         Dim f As frmEvolucion = Simulacion()
         Dim rejilla As DataGrid = Campo(f, "_DataGrid1")
         Dim ancho As Integer = rejilla.Width
@@ -169,7 +169,7 @@ Public Class SimulacionTests
     End Sub
 
     <Fact>
-    Public Sub J19_GraficaDeCadaVariableFrenteALaEdad()
+    Public Sub GraficaDeCadaVariableFrenteALaEdad()
         Dim f As frmEvolucion = Simulacion()
         Llama(f, "linkLabel2_LinkClicked", Nothing, Nothing)
         f.CheckedListBox1.SetItemChecked(f.CheckedListBox1.Items.IndexOf("N"), True)
@@ -205,7 +205,7 @@ Public Class SimulacionTests
     End Sub
 
     <Fact>
-    Public Sub J18_InformeDeEvolucion()
+    Public Sub InformeDeEvolucion()
         Dim f As frmEvolucion = Simulacion()
         Llama(f, "linkLabel2_LinkClicked", Nothing, Nothing)
         Llama(f, "LinkLabel7_LinkClicked", Nothing, Nothing)
