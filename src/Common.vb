@@ -1,21 +1,19 @@
 Module Common
 
     Function NombrePath(ByVal path As String) As String
-        Dim b As String
+        Dim sufijo As String
         Dim i, n As Short
-        Dim md As Short = 1
         n = Len(path)
 
         ' Grows the suffix from the right, so the first separator found is the last one:
         ' "C:\a\b.txt" and "/a/b.txt" give "b.txt". With no separator, or an empty path, Nothing
         ' is returned.
-        For i = md To n Step 1
+        For i = 1 To n Step 1
 
-            b = Microsoft.VisualBasic.Right(path, i)
+            sufijo = Microsoft.VisualBasic.Right(path, i)
 
-            If Mid(b, 1, 1) = "\" Or Mid(b, 1, 1) = "/" Then
-                b = Microsoft.VisualBasic.Right(path, i - 1)
-                Return b
+            If Mid(sufijo, 1, 1) = "\" Or Mid(sufijo, 1, 1) = "/" Then
+                Return Microsoft.VisualBasic.Right(path, i - 1)
             End If
 
         Next

@@ -186,7 +186,7 @@ Module Module1
                 Gi = Math.Exp(ja) * Math.Exp(-(-167.5 + (999.1 - 50.34 * k) / ja) * t ^ -0.8936)
                 Exit Function
             Case 4   ' Ba
-                Gi = 1.512 * N ^ 0.3799 * Math.Exp(-27.01 / CSng(t) + 0.07972 * S)
+                Gi = 1.512 * N ^ 0.3799 * Math.Exp(-27.01 / t + 0.07972 * S)
                 Exit Function
             Case 5   ' Q
                 Gi = 104.8 * (1 - Math.Exp(-0.006031 * t)) ^ (14.62 / S + 167.1 / N)
@@ -203,7 +203,6 @@ Module Module1
     ''' </summary>
     Public Function Gp(ByVal modelo As Short, ByVal t As Short, ByVal G1 As Single, ByVal Ho1 As Single, ByVal Ho2 As Single, ByVal N1 As Single, ByVal N2 As Single, ByVal Ne As Single, ByVal ttuc As Single, ByVal Ndc As Single) As Single
         Dim ja As Single
-        Dim tprima As Single = t - 1 - ttuc
         Dim t1 As Short = CShort(t - 1)
         Dim t2 As Short = t
         Select Case modelo
@@ -221,7 +220,7 @@ Module Module1
                 Gp = Math.Exp(ja) * Math.Exp(-(-167.5 + (999.1 - 50.34 * k) / ja) * t ^ (-0.8936))
                 Exit Function
             Case 4   ' Ba
-                ja = CSng((0.5 * t1 ^ -0.9385 * (-136.4 + t1 ^ 0.9385 * Math.Log(G1) + (2571.2 * t1 ^ (0.9385) + (136.4 - t1 ^ 0.9385 * Math.Log(G1)) ^ 2) ^ 0.5)))
+                ja = 0.5 * t1 ^ -0.9385 * (-136.4 + t1 ^ 0.9385 * Math.Log(G1) + (2571.2 * t1 ^ (0.9385) + (136.4 - t1 ^ 0.9385 * Math.Log(G1)) ^ 2) ^ 0.5)
                 Gp = Math.Exp(ja) * Math.Exp((136.4 - 642.8 / ja) * t2 ^ -0.9385)
                 Exit Function
 
@@ -265,7 +264,7 @@ Module Module1
                 Case 5
                     ' A constant loss of 1.533 % per year: 1000 trees over 10 years leave about
                     ' 858.
-                    Return N1 * Math.Exp(-0.01533 * CShort(t2 - t1))
+                    Return N1 * Math.Exp(-0.01533 * (t2 - t1))
                 Case Else
                     Return N1
             End Select
@@ -279,41 +278,41 @@ Module Module1
     ''' cm diameter class, from 0–1 up to 120–121, so Matriz needs at least 121 elements.
     ''' </summary>
     Public Sub Desagregacion(ByVal modelo As Short, ByVal Ho As Single, ByVal Dg As Single, ByVal t As Short, ByVal n2 As Single, ByRef Matriz() As Single, ByVal g As Single)
-        Dim C1, C2, C3, C4, Prof As Single
+        Dim deltaC, cIzq, forma, escala, cDer As Single
         Dim Raiz(101) As Single, i As Short
-        Prof = 20
-        ' Bisection for the Weibull shape between C2 = 1 and Prof = 20. It stops on an exact zero
+        cDer = 20
+        ' Bisection for the Weibull shape between cIzq = 1 and cDer = 20. It stops on an exact zero
         ' of WeibullC or when the midpoint moves less than 0.0001.
-        C2 = 1
-        Raiz(0) = C2
+        cIzq = 1
+        Raiz(0) = cIzq
         For i = 1 To 100
-            Raiz(i) = (C2 + Prof) / 2
+            Raiz(i) = (cIzq + cDer) / 2
             If WeibullC(modelo, Ho, Dg, Raiz(i), t, n2, g) = 0 Then
                 Exit For
             End If
-            C1 = Raiz(i) - Raiz(i - 1)
-            If Math.Abs(C1) < 0.0001 Then
+            deltaC = Raiz(i) - Raiz(i - 1)
+            If Math.Abs(deltaC) < 0.0001 Then
                 Exit For
             End If
             ' A sign change between the midpoint and the upper bound puts the root above the
             ' midpoint, so the lower bound moves up. Otherwise the upper bound moves down. If
             ' neither product is negative, the bounds stay put, the next midpoint repeats and the
             ' 0.0001 test ends the loop.
-            If WeibullC(modelo, Ho, Dg, Raiz(i), t, n2, g) * WeibullC(modelo, Ho, Dg, Prof, t, n2, g) < 0 Then
-                C2 = Raiz(i)
-            ElseIf WeibullC(modelo, Ho, Dg, C2, t, n2, g) * WeibullC(modelo, Ho, Dg, Raiz(i), t, n2, g) < 0 Then
-                Prof = Raiz(i)
+            If WeibullC(modelo, Ho, Dg, Raiz(i), t, n2, g) * WeibullC(modelo, Ho, Dg, cDer, t, n2, g) < 0 Then
+                cIzq = Raiz(i)
+            ElseIf WeibullC(modelo, Ho, Dg, cIzq, t, n2, g) * WeibullC(modelo, Ho, Dg, Raiz(i), t, n2, g) < 0 Then
+                cDer = Raiz(i)
             End If
         Next
-        C3 = Raiz(i) : Dim dMedio As Single
+        forma = Raiz(i) : Dim dMedio As Single
         dMedio = Dm(modelo, Dg, Ho, t, n2, g)
         ' The Weibull mean is b·Γ(1+1/c), so this scale makes the fitted mean equal dMedio.
-        C4 = dMedio / CDbl(Gamma(1 + 1 / C3))
+        escala = dMedio / Gamma(1 + 1 / forma)
 
         For i = 0 To 120
             ' Each class is the difference of the cumulative distribution at i+1 and at i cm. The
             ' classes sum to the share below 121 cm, which is at most 1.
-            Matriz(i) = FrecuenciaCD((i + 1), C4, C3) - FrecuenciaCD(i, C4, C3)
+            Matriz(i) = FrecuenciaCD((i + 1), escala, forma) - FrecuenciaCD(i, escala, forma)
         Next
     End Sub
 
@@ -325,8 +324,8 @@ Module Module1
     End Function
     ''' <summary>
     ''' Zero when a Weibull with shape C and mean dMedio has the variance Dg² − dMedio². This treats
-    ''' Dg as the quadratic mean diameter, so Dg² = mean² + variance. The return type is left as
-    ''' Object.
+    ''' Dg as the quadratic mean diameter, so Dg² = mean² + variance. It returns a boxed Double,
+    ''' as its return type is Object.
     ''' </summary>
     Public Function WeibullC(ByVal modelo As Short, ByVal Ho As Single, ByVal Dg As Single, ByVal C As Single, ByVal t As Short, ByVal N As Single, ByVal G As Single)
         Dim dMedio, var As Single
@@ -340,23 +339,23 @@ Module Module1
     ''' below Dg. Codes outside 0–5 return 0.
     ''' </summary>
     Public Function Dm(ByVal modelo As Short, ByVal Dg As Single, ByVal Ho As Single, ByVal t As Short, ByVal N As Single, ByVal G As Single) As Single
-        Dim qq, wej, kme, delta As Single
+        Dim a0, a1, a2, a3 As Single
         Select Case modelo
             Case 0 'Pinus radiata
-                qq = -1.2777
-                wej = 0.000125
-                kme = 0.0462
-                delta = 0.00854
+                a0 = -1.2777
+                a1 = 0.000125
+                a2 = 0.0462
+                a3 = 0.00854
                 ' Site index at reference age 20, computed from the current Ho and age and used
                 ' here as a predictor.
                 Dim S As Single = Hod(modelo, 0, 20, Ho, t)
                 Dm = Dg - (Math.Exp(0.1449 - (19.76 / t) + 0.0001345 * N + 0.03264 * S))
             Case 1 'Pinus sylvestris
-                qq = -1.2942
-                wej = 0.000187
-                kme = 0.0363
-                delta = 0
-                Dm = Dg - (Math.E ^ (qq + wej * N + kme * Ho + delta * t))
+                a0 = -1.2942
+                a1 = 0.000187
+                a2 = 0.0363
+                a3 = 0
+                Dm = Dg - (Math.E ^ (a0 + a1 * N + a2 * Ho + a3 * t))
             Case 2, 3 'Pp
                 Dm = Dg - Math.Exp(-0.4456 - (10.99 / t) + 0.02221 * Ho)
             Case 4 'FDvBerbes-Blanco 1988b
@@ -435,19 +434,19 @@ Module Module1
 
     ''' <summary>
     ''' Quadratic mean diameter from total G and total N: G = 30 and N = 1000 give √(120 / 3141.6) ×
-    ''' 100 ≈ 19.5. n1 is a Short, so a total above 32767 trees throws an overflow.
+    ''' 100 ≈ 19.5. nTotal is a Short, so a total above 32767 trees throws an overflow.
     ''' </summary>
     Public Function DgDesagregado(ByVal ds As DataView) As Single
         Dim r As DataRowView
-        Dim n1 As Short
-        Dim verg As Single
+        Dim nTotal As Short
+        Dim gTotal As Single
         Dim nFila As Short
         For Each r In ds
             nFila = CShort(r("N"))
-            verg += r("G")
-            n1 += nFila
+            gTotal += r("G")
+            nTotal += nFila
         Next
-        Return (Math.Sqrt(4 * verg / (n1 * Math.PI)) * 100)
+        Return (Math.Sqrt(4 * gTotal / (nTotal * Math.PI)) * 100)
     End Function
 
     ''' <summary>
@@ -475,14 +474,14 @@ Module Module1
     ''' exceed h, because heights above h give a negative base to a fractional power.
     ''' </summary>
     Public Function int_num_vi(ByVal hbase As Single, ByVal hapice As Single, ByVal d As Single, ByVal h As Single) As Single
-        Dim var, k, suma, z As Single
-        var = 0.01
-        k = hbase + 5 / 1000
+        Dim paso, hi, suma, vTramo As Single
+        paso = 0.01
+        hi = hbase + 5 / 1000
         suma = 0
-        While k <= hapice
-            z = Math.PI / 4 * (di_kozak(k, d, h) / 100) ^ 2 * var
-            k += var
-            suma += z
+        While hi <= hapice
+            vTramo = Math.PI / 4 * (di_kozak(hi, d, h) / 100) ^ 2 * paso
+            hi += paso
+            suma += vTramo
         End While
         Return suma
     End Function
@@ -502,15 +501,13 @@ Module Module1
         Dim b4 As Single = 2.813
         Dim b5 As Single = 0.05345
         Dim b6 As Single = 0.3332
-        Dim var As Single
 
 
         Dim p As Single = 1.3 / h
         Dim z As Single = hi / h
         Dim x0 As Single = 1 - (z ^ (1 / 3))
         Dim x As Single = x0 / (1 - (p ^ (1 / 3)))
-        var = a0 * d ^ a1 * h ^ a2 * x ^ (b0 + b1 * z ^ 4 + b2 * (1 / Math.Exp(d / h)) + b3 * x ^ 0.1 + b4 * (1 / d) + b5 * h ^ x0 + b6 * x)
-        Return var
+        Return a0 * d ^ a1 * h ^ a2 * x ^ (b0 + b1 * z ^ 4 + b2 * (1 / Math.Exp(d / h)) + b3 * x ^ 0.1 + b4 * (1 / d) + b5 * h ^ x0 + b6 * x)
     End Function
 
     ''' <summary>
@@ -539,8 +536,7 @@ Module Module1
                 Xder = Raiz(i)
             End If
         Next
-        i = Math.Round(Raiz(i))
-        Return i
+        Return Math.Round(Raiz(i))
     End Function
 
     ''' <summary>

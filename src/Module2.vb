@@ -418,7 +418,7 @@ Module Module2
         Dim V2 As Single
         Dim V3 As Single
         Dim dvr As DataRowView
-        Dim a As Single
+        Dim piesHa As Single
         Dim x As Short
         Dim width As Short
         Dim rtf2 As String
@@ -431,16 +431,16 @@ Module Module2
         ' "de" fields, 2 with "si" and 3 with "Tr".
         For Each dvr In dv
             If EsN Then
-                a = dvr("N")
+                piesHa = dvr("N")
             Else
-                a = dvr("Ne")
+                piesHa = dvr("Ne")
             End If
-            N3 = N3 + dvr("TrozasTr") * a
-            N1 = N1 + dvr("Trozasde") * a
-            N2 = N2 + dvr("Trozassi") * a
-            V1 = V1 + dvr("Vde") * a
-            V2 = V2 + dvr("Vsi") * a
-            V3 = V3 + dvr("Vtr") * a
+            N3 = N3 + dvr("TrozasTr") * piesHa
+            N1 = N1 + dvr("Trozasde") * piesHa
+            N2 = N2 + dvr("Trozassi") * piesHa
+            V1 = V1 + dvr("Vde") * piesHa
+            V2 = V2 + dvr("Vsi") * piesHa
+            V3 = V3 + dvr("Vtr") * piesHa
         Next
         ' Volumes are rounded to three decimals once, and both Vx% and Pt use these rounded
         ' values. PreD 40 with V1 = 12.3456 gives 12.346 and a Pt of 493.84.
@@ -979,7 +979,7 @@ Module Module2
         Dim strRtf As String = ""
         Dim x As Short = 0
         Dim width As Short = 0
-        Dim sing1 As String
+        Dim sign1 As String
         Dim sign2 As String
 
         ' DEfinicion tabla
@@ -1046,13 +1046,13 @@ Module Module2
             '-------------------------------------------------------------------
             ': DATOS
 
-            sing1 = "+"
+            sign1 = "+"
             sign2 = ""
             ' A cost row gets a "-" before its value and no sign before its present value, so that
             ' cell's sign comes from the Flujo number itself. Income rows get "+" on both. A cost
             ' with Cantidad2 150 prints "-150.00".
             If row("Gasto") = True Then
-                sing1 = "-"
+                sign1 = "-"
             Else
                 sign2 = "+"
             End If
@@ -1063,7 +1063,7 @@ Module Module2
             strRtf = strRtf & ManageNullStr(row("Periodo")) & "\cell "
             strRtf = strRtf & ManageNullStr(row("Concepto")) & "\cell "
             ' "#0.00" always shows two decimals: 3 prints "3.00".
-            strRtf = strRtf & sing1 & ManageNullStr(Format(Math.Round(row("Cantidad2"), 2), "#0.00")) & "\cell "
+            strRtf = strRtf & sign1 & ManageNullStr(Format(Math.Round(row("Cantidad2"), 2), "#0.00")) & "\cell "
             strRtf = strRtf & sign2 & ManageNullStr(Format(Math.Round(row("Flujo"), 2), "#0.00")) & "\cell "
 
             strRtf = strRtf + "\row\trowd\trgaph108\trleft-108\trbrdrl\brdrs\brdrw10 \trbrdrt\brdrs\brdrw10 " & _
