@@ -6,8 +6,8 @@ Public Class frmRejilla
         Ds = DsTemporal
     End Sub
 
-    Sub Set_Tabla(ByRef dvTemporal As String)
-        Tabla = dvTemporal
+    Sub Set_Tabla(ByRef TablaTemporal As String)
+        Tabla = TablaTemporal
     End Sub
 
     ''' <summary>

@@ -39,8 +39,8 @@ Partial Public Class frmVAN
     End Sub
 
 
-    Public Sub Set_CF(ByRef IdTemporal As Short)
-        CF = IdTemporal
+    Public Sub Set_CF(ByRef CFTemporal As Short)
+        CF = CFTemporal
     End Sub
 
 
@@ -124,16 +124,16 @@ Partial Public Class frmVAN
 
         'A partir de aqui carga los enlaces para recalcular las cortas
         'cuyos valores se modifcan desde la ventana CP
-        Cargar_lick_CF()
+        Cargar_link_CF()
 
     End Sub
 
     ''' <summary>
     ''' Adds one "Recalcular corta" link per Evolucion row with Ne &gt; 0, each tagged with its row
-    ''' for the LinkLabel handler. With no such rows, Label15 stays visible and LinkLabel1 is not
+    ''' for LinkCorta_LinkClicked. With no such rows, Label15 stays visible and LinkLabel1 is not
     ''' added.
     ''' </summary>
-    Private Sub Cargar_lick_CF()
+    Private Sub Cargar_link_CF()
         Try
 
             Dim cont, desp As Integer
@@ -150,8 +150,7 @@ Partial Public Class frmVAN
                         CollapsiblePanel5.Controls.Add(LinkLabel1)
                         Label15.Visible = False
                     End If
-                    Dim dw2 As New DataView
-                    Dim id As Integer = row("Id_Evolucion")
+                    Dim Idev As Integer = row("Id_Evolucion")
                     Dim ed As Integer = row("Edad")
                     Dim lnkLabel As New LinkLabel
                     With CollapsiblePanel5
@@ -165,7 +164,7 @@ Partial Public Class frmVAN
                         lnkLabel.TabStop = True
                         lnkLabel.Text = "Recalcular corta " & ed & " años"
                         lnkLabel.Tag = row
-                        AddHandler lnkLabel.LinkClicked, AddressOf LinkLabel
+                        AddHandler lnkLabel.LinkClicked, AddressOf LinkCorta_LinkClicked
                         .Controls.Add(lnkLabel)
                     End With
                     cont = cont + 24
@@ -741,7 +740,6 @@ Partial Public Class frmVAN
             For Each row In dw
 
                 If row("Ne") > 0 Then
-                    Dim dw2 As New DataView
 
                     Idev = row("Id_Evolucion")
                     Edad = row("Edad")
@@ -821,7 +819,7 @@ Partial Public Class frmVAN
     ''' Opens frmCP for the single cut stored in the clicked link's Tag, then rebuilds timber
     ''' income.
     ''' </summary>
-    Private Sub LinkLabel(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkCorta_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
         Try
             Dim sLnk As System.Windows.Forms.Control = CType(sender, System.Windows.Forms.Control)
 
@@ -876,7 +874,6 @@ Partial Public Class frmVAN
             For Each row In dw
 
                 If row("Ne") > 0 Then
-                    Dim dw2 As New DataView
 
                     Idev = row("Id_Evolucion")
                     Edad = row("Edad")
