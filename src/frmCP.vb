@@ -1,6 +1,5 @@
 Option Explicit On 
 Imports System.IO
-Imports System.Drawing.Printing
 Public Class frmCP
     Inherits System.Windows.Forms.Form
     Dim ds As New DataSet
@@ -9,7 +8,7 @@ Public Class frmCP
     Public formPadre As Form
     Dim NumeroE As Single = 2.7182817#
     Dim Id As ArrayList
-    Dim ListaIdY As ArrayList
+    Dim ListaEdades As ArrayList
     Dim Rodal As String
     Dim modelo As Short
 
@@ -25,17 +24,17 @@ Public Class frmCP
     ''' Points the views at the evolution Id(i). dataDs must have been called first, because
     ''' ds.Tables("Desagregacion") is read here.
     ''' </summary>
-    Public Sub Coge_Id(ByRef Idx As ArrayList, ByRef Idy As ArrayList, ByVal Rodal As String, ByVal i As Integer, ByVal Informe As Boolean)
+    Public Sub Coge_Id(ByRef Ids As ArrayList, ByRef Edades As ArrayList, ByVal Rodal As String, ByVal i As Integer, ByVal Informe As Boolean)
         ' Esta funcion recibe el identificador de donde proviene la participacion seleccionada
         CheckBox1.Visible = Informe
         CheckBox1.Checked = Informe
         Me.Rodal = Rodal
-        ListaIdY = Idy
+        ListaEdades = Edades
 
         dvDesagregacion.Table = ds.Tables("Desagregacion")
         
 
-        Id = Idx
+        Id = Ids
 
         dvDesagregacion.RowFilter = "Id_Evolucion = " & Id(i)
         DataView1.Table = ds.Tables("Desagregacion")
@@ -58,7 +57,7 @@ Public Class frmCP
     End Sub
 
 
-    Private Sub frmDesagregacion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The schema is loaded before the optional data file, so the Destinos table exists even
         ' when Data1.xml is missing.
         Data.ReadXmlSchema(Common.AppPath(False) & "Dataset1.xsd")
@@ -93,7 +92,7 @@ Public Class frmCP
         Dim a, b, c, e, f As Single
         Dim mp As Single = 0.1
         Dim g, i, j, dx, dl, k As Single
-        Dim Rx, riz As Single
+        Dim Rx As Single
         Dim Lc, Lsi, bp As Single
         Dim pi As Object
         Dim s, t As Single
@@ -163,8 +162,7 @@ Public Class frmCP
         ' bp depends only on d, h and the model coefficients, never on hi, so it is the same for
         ' every height along one tree.
         bp = Math.Sqrt((a * d ^ b * h ^ (c - pi / g)) / (g * (ib - ibi) + i * (ibi - e * ipi) + j * e * ipi))
-        riz = bp * Math.Sqrt(h ^ ((pi - g) / g) * (1 - Rx) ^ ((pi - k) / k) * e ^ (dx + dl) * f ^ dl) - di
-        Return riz
+        Return bp * Math.Sqrt(h ^ ((pi - g) / g) * (1 - Rx) ^ ((pi - k) / k) * e ^ (dx + dl) * f ^ dl) - di
     End Function
     ''' <summary>
     ''' Returns the height in metres, between 0 and h, where the stem profile of a tree with
@@ -195,7 +193,7 @@ Public Class frmCP
 
             ' The exact-zero test checks the root directly, before the width test, so a midpoint
             ' that hits the target diameter exactly is returned at once.
-            If CSng(Perfil(d, h, di, pto(medio))) = 0 Then
+            If Perfil(d, h, di, pto(medio)) = 0 Then
                 Exit While
             End If
 
@@ -207,10 +205,10 @@ Public Class frmCP
                 ' Bisection keeps the half whose ends differ in sign. If neither product is
                 ' negative, the bounds stay put, the next midpoint repeats, and the width test
                 ' ends the loop.
-                If CSng(Perfil(d, h, di, pto(medio))) * CSng(Perfil(d, h, di, a)) < 0 Then
+                If Perfil(d, h, di, pto(medio)) * Perfil(d, h, di, a) < 0 Then
                     b = pto(medio)
 
-                ElseIf CSng(Perfil(d, h, di, b)) * CSng(Perfil(d, h, di, pto(medio))) < 0 Then
+                ElseIf Perfil(d, h, di, b) * Perfil(d, h, di, pto(medio)) < 0 Then
 
                     a = pto(medio)
 
@@ -233,52 +231,52 @@ Public Class frmCP
     ''' volume is integrated in 1 cm slices.
     ''' </summary>
     Public Sub Rellena_Cubicaciones()
-        Dim cont As Integer = 1 ' Variable para localizar los fallos
+        Dim parte As Integer = 1 ' Variable para localizar los fallos
         Const Ax As Double = 0.00007853981633974483
 
         Try
-            Dim DeCC, SiCC, TrCC, Ni As Single
+            Dim DeCC, SiCC, TrCC, Altura As Single
             Dim dced, dcsi, dctr As Single
-            Dim Diametro, Funcion As Single
-            Dim trozasde, trozamasde As Short
+            Dim Diametro, DiametroBase As Single
+            Dim trozasde, trozassi As Short
             Dim trozastr As Integer
-            Dim rojo As Single
-            Dim alca, baca As Single
+            Dim alturaTr As Single
+            Dim alturaDe, alturaSi As Single
 
             DeCC = 0
             SiCC = 0
             TrCC = 0
-            Dim dico As Single
-            dico = 0.01
+            Dim paso As Single
+            paso = 0.01
             ' Writes "0,1" back into the box. It reads as 0.1 only under a culture that uses the
             ' comma as decimal separator.
             If CSng(txtTrituracionDM.Text) = 0 Then txtTrituracionDM.Text = "0,1"
-            cont = 2
+            parte = 2
 
             For Each row As DataRowView In dvCubica
                 Diametro = row("CD")
-                Ni = row("h")
+                Altura = row("h")
 
                 ' Diameter at 0.1 m. A minimum diameter above this gives the product no usable
                 ' length.
-                Funcion = Perfil(Diametro, Ni, 0, 0.1)
+                DiametroBase = Perfil(Diametro, Altura, 0, 0.1)
 
-                If CSng(txtTrituracionDM.Text) > Funcion Then
+                If CSng(txtTrituracionDM.Text) > DiametroBase Then
                     dctr = 0.1
                 Else
-                    dctr = Hl(Diametro, Ni, IIf(IsNumeric(txtTrituracionDM.Text), CSng(txtTrituracionDM.Text), 0))
+                    dctr = Hl(Diametro, Altura, IIf(IsNumeric(txtTrituracionDM.Text), CSng(txtTrituracionDM.Text), 0))
                 End If
 
-                If CSng(txtSierraDM.Text) > Funcion Then
+                If CSng(txtSierraDM.Text) > DiametroBase Then
                     dcsi = 0.1
                 Else
-                    dcsi = Hl(Diametro, Ni, IIf(IsNumeric(txtSierraDM.Text), CSng(txtSierraDM.Text), 0))
+                    dcsi = Hl(Diametro, Altura, IIf(IsNumeric(txtSierraDM.Text), CSng(txtSierraDM.Text), 0))
                 End If
 
-                If CSng(txtDesenrrolloDM.Text) > Funcion Then
+                If CSng(txtDesenrrolloDM.Text) > DiametroBase Then
                     dced = 0.1
                 Else
-                    dced = Hl(Diametro, Ni, IIf(IsNumeric(txtDesenrrolloDM.Text), CSng(txtDesenrrolloDM.Text), 0))
+                    dced = Hl(Diametro, Altura, IIf(IsNumeric(txtDesenrrolloDM.Text), CSng(txtDesenrrolloDM.Text), 0))
                 End If
 
 
@@ -289,8 +287,8 @@ Public Class frmCP
 
                 ' Destination 2 starts where the whole destination 1 logs end, not at its own
                 ' diameter height. Destination 3 is chained the same way.
-                trozamasde = Int((dcsi - dced) * 100 / CDbl(txtSierraLT.Text))
-                dcsi = trozamasde * (CDbl(txtSierraLT.Text) / 100) + dced
+                trozassi = Int((dcsi - dced) * 100 / CDbl(txtSierraLT.Text))
+                dcsi = trozassi * (CDbl(txtSierraLT.Text) / 100) + dced
 
                 trozastr = Int((dctr - dcsi) * 100 / CDbl(txtTrituracionLT.Text))
                 dctr = trozastr * (CDbl(txtTrituracionLT.Text) / 100) + dcsi
@@ -304,36 +302,36 @@ Public Class frmCP
                 If dctr = 0 Then dctr = 0.1
 
 
-                Ni = Math.Round(Ni, 2)
+                Altura = Math.Round(Altura, 2)
 
                 ' Midpoint rule over 1 cm slices. The exit test drops the last slice that would
                 ' pass the limit, and a zero log count skips the product entirely.
-                For alca = 0.1 To dced Step dico
-                    If trozasde = 0 Or dced - alca < dico Then Exit For
+                For alturaDe = 0.1 To dced Step paso
+                    If trozasde = 0 Or dced - alturaDe < paso Then Exit For
 
-                    DeCC = DeCC + dico * Ax * Perfil(Diametro, Ni, 0, alca + dico / 2) ^ 2
-
-                Next
-                For baca = dced To dcsi Step dico
-                    If trozamasde = 0 Or dcsi - baca < dico Then Exit For
-
-                    SiCC = SiCC + dico * Ax * Perfil(Diametro, Ni, 0, baca + dico / 2) ^ 2
-                Next
-                For rojo = dcsi To dctr Step dico
-                    If dctr - rojo < dico Or trozastr = 0 Then Exit For
-
-                    TrCC = TrCC + dico * Ax * Perfil(Diametro, Ni, 0, rojo + dico / 2) ^ 2
-
+                    DeCC = DeCC + paso * Ax * Perfil(Diametro, Altura, 0, alturaDe + paso / 2) ^ 2
 
                 Next
+                For alturaSi = dced To dcsi Step paso
+                    If trozassi = 0 Or dcsi - alturaSi < paso Then Exit For
+
+                    SiCC = SiCC + paso * Ax * Perfil(Diametro, Altura, 0, alturaSi + paso / 2) ^ 2
+                Next
+                For alturaTr = dcsi To dctr Step paso
+                    If dctr - alturaTr < paso Or trozastr = 0 Then Exit For
+
+                    TrCC = TrCC + paso * Ax * Perfil(Diametro, Altura, 0, alturaTr + paso / 2) ^ 2
 
 
-                cont = 3
+                Next
+
+
+                parte = 3
                 row.BeginEdit()
                 row("Vtr") = TrCC
                 row("Vde") = DeCC
                 row("Vsi") = SiCC
-                row("Trozassi") = trozamasde
+                row("Trozassi") = trozassi
                 row("trozasde") = trozasde
                 row("trozastr") = trozastr
                 PuD = CSng(txtDesenrrolloPrecio.Text)
@@ -352,7 +350,7 @@ Public Class frmCP
                 TrCC = 0
                 SiCC = 0
                 DeCC = 0
-                trozamasde = 0
+                trozassi = 0
                 trozasde = 0
                 trozastr = 0
 
@@ -360,9 +358,9 @@ Public Class frmCP
 
         Catch ex As Exception
 
-            ' cont tells the stage: 2 while computing, 3 while writing the row. Non-numeric text
+            ' parte tells the stage: 2 while computing, 3 while writing the row. Non-numeric text
             ' in any box throws here.
-            MsgBox(ex.Message & " PARTE: " & cont, MsgBoxStyle.Critical, "ERROR")
+            MsgBox(ex.Message & " PARTE: " & parte, MsgBoxStyle.Critical, "ERROR")
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -427,7 +425,7 @@ Public Class frmCP
             Dim i As Integer = 0
             For Each temp In Id
 
-                Coge_Id(Id, ListaIdY, Rodal, i, CheckBox1.Checked)
+                Coge_Id(Id, ListaEdades, Rodal, i, CheckBox1.Checked)
 
                 Rellena_Cubicaciones()
 
@@ -476,18 +474,18 @@ Public Class frmCP
             Me.Cursor = Cursors.WaitCursor
 
             Dim i As Integer = 0
-            ' Id and ListaIdY are read in parallel by index i. Each entry is classified and, if
+            ' Id and ListaEdades are read in parallel by index i. Each entry is classified and, if
             ' asked, gets its own report.
             For Each temp In Id
 
-                Coge_Id(Id, ListaIdY, Rodal, i, CheckBox1.Checked)
+                Coge_Id(Id, ListaEdades, Rodal, i, CheckBox1.Checked)
 
                 Rellena_Cubicaciones()
                 If CheckBox1.Checked Then
                     Dim Informe As New frmInformes()
-                    Informe.CargaRTF(BuildDesagrega(modelo, Rodal & " (t = " & ListaIdY(i) & ")", dvDesagregacion, txtDesenrrolloPrecio.Text, txtSierraPrecio.Text, txtTrituracionPrecio.Text, txtDesenrrolloDM.Text, txtSierraDM.Text, txtTrituracionDM.Text, txtDesenrrolloLT.Text, txtSierraLT.Text, txtTrituracionLT.Text, RadioButton2.Checked, nombreD, nombreS, nombreT))
+                    Informe.CargaRTF(BuildDesagrega(modelo, Rodal & " (t = " & ListaEdades(i) & ")", dvDesagregacion, txtDesenrrolloPrecio.Text, txtSierraPrecio.Text, txtTrituracionPrecio.Text, txtDesenrrolloDM.Text, txtSierraDM.Text, txtTrituracionDM.Text, txtDesenrrolloLT.Text, txtSierraLT.Text, txtTrituracionLT.Text, RadioButton2.Checked, nombreD, nombreS, nombreT))
                     Informe.MdiParent = formPadre
-                    Informe.Text = "Informe - CP: " & Rodal & " (t = " & ListaIdY(i) & ")"
+                    Informe.Text = "Informe - CP: " & Rodal & " (t = " & ListaEdades(i) & ")"
                     Informe.Show()
                 End If
 
@@ -519,8 +517,8 @@ Public Class frmCP
             ' Moving focus makes the edited text box push its value into the bound row before the
             ' data is saved.
             Me.Button1.Focus()
-            ' Saving needs Data1.xml to exist in the application folder, and the folder is created
-            ' above if it is missing.
+            ' Data1.xml is written into the application folder, which is created above if it is
+            ' missing.
             Data.AcceptChanges()
             Data.WriteXml(Common.AppPath(False) & "Data1.xml")
         End If

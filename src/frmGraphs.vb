@@ -25,9 +25,6 @@ Friend Class frmGraphs
 
         Dim pane As ZedGraph.GraphPane = Me.ZedGraphControl1.GraphPane
 
-        Dim contvar As Int16 = 0
-        Dim Referencia As Boolean = False
-        Dim numCurvas As Int16 = 0
         ' Text positions are fractions of the chart area, so the label block stays in place
         ' whatever the data range.
         Dim pos As Single = 0.13F
@@ -81,7 +78,7 @@ Friend Class frmGraphs
 
             Dim myCurve As ZedGraph.LineItem
 
-            ' Any variable other than Cc, Cm or N is drawn in red.
+            ' Cc is drawn in green, Cm in blue and any other variable, N included, in red.
             If nombre = "Cc" Then
                 myCurve = pane.AddCurve(nombre, ListaPuntos, Color.Green, ZedGraph.SymbolType.Default)
             ElseIf nombre = "Cm" Then
@@ -97,75 +94,75 @@ Friend Class frmGraphs
 
         ' The labels sit one above another at Y from 0.15 to 0.24. This first one is shifted 0.01
         ' to the left.
-        Dim text0 As New ZedGraph.TextObj("GesMO© 2.1", pos - 0.01, 0.15F, ZedGraph.CoordType.ChartFraction)
+        Dim textoVersion As New ZedGraph.TextObj("GesMO© 2.1", pos - 0.01, 0.15F, ZedGraph.CoordType.ChartFraction)
 
         ' AlignH as H coordinate in frame rect, AlignV as V coordinate in tic rect
-        text0.Location.AlignH = ZedGraph.AlignH.Left
-        text0.Location.AlignV = ZedGraph.AlignV.Bottom
+        textoVersion.Location.AlignH = ZedGraph.AlignH.Left
+        textoVersion.Location.AlignV = ZedGraph.AlignV.Bottom
 
         ' Set the frame and background color
-        text0.FontSpec.Border.IsVisible = False
-        text0.FontSpec.Fill = New ZedGraph.Fill(Color.White, Color.White, 45.0F)
-        text0.FontSpec.StringAlignment = StringAlignment.Center
-        text0.FontSpec.Size = 18
-        pane.GraphObjList.Add(text0)
+        textoVersion.FontSpec.Border.IsVisible = False
+        textoVersion.FontSpec.Fill = New ZedGraph.Fill(Color.White, Color.White, 45.0F)
+        textoVersion.FontSpec.StringAlignment = StringAlignment.Center
+        textoVersion.FontSpec.Size = 18
+        pane.GraphObjList.Add(textoVersion)
 
         ' Add protected text
-        Dim text1 As New ZedGraph.TextObj("©2008 Northfield Forest Institute", pos, 0.17F, ZedGraph.CoordType.ChartFraction)
+        Dim textoCopyright As New ZedGraph.TextObj("©2008 Northfield Forest Institute", pos, 0.17F, ZedGraph.CoordType.ChartFraction)
 
         ' AlignH as H coordinate in frame rect, AlignV as V coordinate in tic rect
-        text1.Location.AlignH = ZedGraph.AlignH.Left
-        text1.Location.AlignV = ZedGraph.AlignV.Bottom
+        textoCopyright.Location.AlignH = ZedGraph.AlignH.Left
+        textoCopyright.Location.AlignV = ZedGraph.AlignV.Bottom
 
         ' Set the frame and background color
-        text1.FontSpec.Border.IsVisible = False
-        text1.FontSpec.Fill = New ZedGraph.Fill(Color.White, Color.White, 45.0F)
-        text1.FontSpec.StringAlignment = StringAlignment.Center
-        text1.FontSpec.Size = 5
+        textoCopyright.FontSpec.Border.IsVisible = False
+        textoCopyright.FontSpec.Fill = New ZedGraph.Fill(Color.White, Color.White, 45.0F)
+        textoCopyright.FontSpec.StringAlignment = StringAlignment.Center
+        textoCopyright.FontSpec.Size = 5
 
-        pane.GraphObjList.Add(text1)
+        pane.GraphObjList.Add(textoCopyright)
 
-        Dim t As New ZedGraph.TextObj("Fecha: " & Common.MonthShort(), pos, 0.2F, ZedGraph.CoordType.ChartFraction)
+        Dim textoFecha As New ZedGraph.TextObj("Fecha: " & Common.MonthShort(), pos, 0.2F, ZedGraph.CoordType.ChartFraction)
 
         ' AlignH as H coordinate in frame rect, AlignV as V coordinate in tic rect
-        t.Location.AlignH = ZedGraph.AlignH.Left
-        t.Location.AlignV = ZedGraph.AlignV.Bottom
+        textoFecha.Location.AlignH = ZedGraph.AlignH.Left
+        textoFecha.Location.AlignV = ZedGraph.AlignV.Bottom
 
         ' Set the frame and background color
-        t.FontSpec.Border.IsVisible = False
-        t.FontSpec.Fill = New ZedGraph.Fill(Color.White, Color.White, 45.0F)
-        t.FontSpec.StringAlignment = StringAlignment.Center
-        t.FontSpec.Size = 7
+        textoFecha.FontSpec.Border.IsVisible = False
+        textoFecha.FontSpec.Fill = New ZedGraph.Fill(Color.White, Color.White, 45.0F)
+        textoFecha.FontSpec.StringAlignment = StringAlignment.Center
+        textoFecha.FontSpec.Size = 7
 
-        pane.GraphObjList.Add(t)
+        pane.GraphObjList.Add(textoFecha)
 
-        Dim ot As New ZedGraph.TextObj("Modelo: " & StrModelo(modelo), pos, 0.22F, ZedGraph.CoordType.ChartFraction)
+        Dim textoModelo As New ZedGraph.TextObj("Modelo: " & StrModelo(modelo), pos, 0.22F, ZedGraph.CoordType.ChartFraction)
 
         ' AlignH as H coordinate in frame rect, AlignV as V coordinate in tic rect
-        ot.Location.AlignH = ZedGraph.AlignH.Left
-        ot.Location.AlignV = ZedGraph.AlignV.Bottom
+        textoModelo.Location.AlignH = ZedGraph.AlignH.Left
+        textoModelo.Location.AlignV = ZedGraph.AlignV.Bottom
 
         ' Set the frame and background color
-        ot.FontSpec.Border.IsVisible = False
-        ot.FontSpec.Fill = New ZedGraph.Fill(Color.White, Color.White, 45.0F)
-        ot.FontSpec.StringAlignment = StringAlignment.Center
-        ot.FontSpec.Size = 7
-        pane.GraphObjList.Add(ot)
+        textoModelo.FontSpec.Border.IsVisible = False
+        textoModelo.FontSpec.Fill = New ZedGraph.Fill(Color.White, Color.White, 45.0F)
+        textoModelo.FontSpec.StringAlignment = StringAlignment.Center
+        textoModelo.FontSpec.Size = 7
+        pane.GraphObjList.Add(textoModelo)
 
         ' Mid from character 9 drops the "Gráfica:" prefix but keeps the space. For example,
         ' "Gráfica: R1" gives " R1".
-        Dim ct As New ZedGraph.TextObj("Rodal: " & Mid(Me.Text, 9), pos, 0.24F, ZedGraph.CoordType.ChartFraction)
+        Dim textoRodal As New ZedGraph.TextObj("Rodal: " & Mid(Me.Text, 9), pos, 0.24F, ZedGraph.CoordType.ChartFraction)
 
         ' AlignH as H coordinate in frame rect, AlignV as V coordinate in tic rect
-        ct.Location.AlignH = ZedGraph.AlignH.Left
-        ct.Location.AlignV = ZedGraph.AlignV.Bottom
+        textoRodal.Location.AlignH = ZedGraph.AlignH.Left
+        textoRodal.Location.AlignV = ZedGraph.AlignV.Bottom
 
         ' Set the frame and background color
-        ct.FontSpec.Border.IsVisible = False
-        ct.FontSpec.Fill = New ZedGraph.Fill(Color.White, Color.White, 45.0F)
-        ct.FontSpec.StringAlignment = StringAlignment.Center
-        ct.FontSpec.Size = 7
-        pane.GraphObjList.Add(ct)
+        textoRodal.FontSpec.Border.IsVisible = False
+        textoRodal.FontSpec.Fill = New ZedGraph.Fill(Color.White, Color.White, 45.0F)
+        textoRodal.FontSpec.StringAlignment = StringAlignment.Center
+        textoRodal.FontSpec.Size = 7
+        pane.GraphObjList.Add(textoRodal)
 
         ' AxisChange recomputes the axis ranges from the new curves, and Invalidate then repaints
         ' the control.
