@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Public Class FrmEstructura
 
     Public Sub New(ByVal dsInicial As DataSet)
@@ -207,8 +206,8 @@ Public Class FrmEstructura
         formEvo.dataV(dataview1)
         ' SelectedIndex counts rows in the order they were added in RellenaLista, not by ID. For
         ' example, index 0 is "Betula alba", whose ID is "4".
-        formEvo.Text = "Simulación: " & dsModelos.Tables("Modelos").Rows((cboModelo.SelectedIndex))("Modelo") & " - " & txtNombre_Rodal.Text
-        ' The simulation window joins the MDI parent of whichever form is active at this moment.
+        formEvo.Text = "Simulación: " & dsModelos.Tables("Modelos").Rows(cboModelo.SelectedIndex)("Modelo") & " - " & txtNombre_Rodal.Text
+        ' The simulation window becomes an MDI child of whichever form is active at this moment.
         formEvo.MdiParent = Form.ActiveForm
         formEvo.Show()
 
@@ -222,7 +221,7 @@ Public Class FrmEstructura
                 Dim G As Single = System.Math.Round(Gi(Me.ds.Tables("Estructura").Rows(curMan.Position)("Modelo"), txtEdad.Text, txtHo.Text, txtN.Text, txtS.Text), 3)
                 Me.ds.Tables("Estructura").Rows(curMan.Position)("G") = G
                 If G = 0 Then
-                    MsgBox("El modelo no pudo estimar G para esa edad. Incremente el valor de la edad", 0 + 64, "Imposible estimar")
+                    MsgBox("El modelo no pudo estimar G para esa edad. Incremente el valor de la edad", MsgBoxStyle.Information, "Imposible estimar")
                 End If
                 txtG.Focus()
             Else
@@ -358,7 +357,7 @@ Public Class FrmEstructura
                     txtN.Text = N(1, txtHo.Text, txtEdad.Text, txtG.Text)
                     ' A result of 0 means the model could not estimate N for this age.
                     If txtN.Text = 0 Then
-                        MsgBox("El modelo no pudo estimar N para esa edad. Incremente el valor de la edad", 0 + 64, "Imposible estimar")
+                        MsgBox("El modelo no pudo estimar N para esa edad. Incremente el valor de la edad", MsgBoxStyle.Information, "Imposible estimar")
                     End If
                     txtN.Focus()
                 Else
@@ -380,7 +379,7 @@ Public Class FrmEstructura
     End Function
 
     Private Sub txtEdad_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEdad.GotFocus
-        ' Commits pending changes so the row values match what is shown before the age is edited.
+        ' Commits the row changes made so far before the age is edited.
         ds.AcceptChanges()
     End Sub
 

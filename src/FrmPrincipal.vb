@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' MDI main window. At most one project child is open at a time, and it is found by its Tag being
 ''' "proyecto".
@@ -37,9 +35,9 @@ Public Class FrmPrincipal
                 Exit Sub
             End If
         Next
-        Dim dir As New FrmEstructura(ds)
-        dir.MdiParent = Me
-        dir.Show()
+        Dim proyecto As New FrmEstructura(ds)
+        proyecto.MdiParent = Me
+        proyecto.Show()
         Me.Cursor = Windows.Forms.Cursors.Default
 
     End Sub
@@ -72,10 +70,10 @@ Public Class FrmPrincipal
                 Exit Sub
             End If
         Next
-        Dim dir As New FrmEstructura(New DataSet)
-        dir.MdiParent = Me
-        dir.Abrir()
-        dir.Show()
+        Dim proyecto As New FrmEstructura(New DataSet)
+        proyecto.MdiParent = Me
+        proyecto.Abrir()
+        proyecto.Show()
 
     End Sub
 
@@ -136,7 +134,7 @@ Public Class FrmPrincipal
     End Sub
 
     Private Sub FrmPrincipal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim dir As FrmEstructura
+        Dim proyecto As FrmEstructura
         ' Element 0 is the program itself, so a length above 1 means a file was passed.
         If Environment.GetCommandLineArgs.Length > 1 Then
             ' Only the last six characters are compared, case-sensitively. A path ending in
@@ -151,12 +149,12 @@ Public Class FrmPrincipal
                 f.ShowDialog()
                 f.Dispose()
             Else
-                dir = New FrmEstructura(New DataSet)
-                dir.MdiParent = Me
-                dir.NuevoPath(Environment.GetCommandLineArgs(1))
+                proyecto = New FrmEstructura(New DataSet)
+                proyecto.MdiParent = Me
+                proyecto.NuevoPath(Environment.GetCommandLineArgs(1))
                 ds.ReadXmlSchema(AppPath(True) + "Evolucion.xsd")
                 ds.ReadXml(AppPath(True) + "nuevo.xmlsys")
-                dir.Show()
+                proyecto.Show()
             End If
         Else
 
