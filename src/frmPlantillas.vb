@@ -73,12 +73,12 @@ Public Class frmPlantillas
     Private Sub cmdMete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMete.Click
 
         Dim dlg As New frmPlantillas2()
-        dlg.Str = Me.txtCondicion.Text
+        dlg.Condiciones = Me.txtCondicion.Text
         dlg.ShowDialog()
         ' An empty result leaves the condition unchanged, so this dialog never clears it.
-        If dlg.Str.Length > 0 Then
+        If dlg.Condiciones.Length > 0 Then
             If Me.curMan.Position <> -1 Then
-                Me.dataview1(Me.curMan.Position)("Condicion") = dlg.Str
+                Me.dataview1(Me.curMan.Position)("Condicion") = dlg.Condiciones
                 Me.dataview1(Me.curMan.Position).EndEdit()
             End If
         End If
@@ -240,9 +240,7 @@ Public Class frmPlantillas
     Private Sub frmPlantillas_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Yes saves, No discards, Cancel (or cancelling the save dialog) keeps the form open.
         If Me.dP.HasChanges() Then
-            Dim res As DialogResult = MessageBox.Show("¿Desea guardar los cambios actuales?", "¿Desea guardar los cambios?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
-
-            Select Case res
+            Select Case MessageBox.Show("¿Desea guardar los cambios actuales?", "¿Desea guardar los cambios?", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                 Case DialogResult.Yes
                     Me.Guardar()
                     If Me.dP.HasChanges() Then e.Cancel = True : Exit Sub

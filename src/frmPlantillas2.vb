@@ -5,17 +5,17 @@ Public Class frmPlantillas2
     ''' Set before showing to reload the list; read after closing for the joined filter, empty when
     ''' none.
     ''' </summary>
-    Public Str As String = ""
+    Public Condiciones As String = ""
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim I As Byte
-        Str = ""
+        Condiciones = ""
         If lstCondicion.Items.Count > 0 Then
             For I = 0 To lstCondicion.Items.Count - 1
                 If I = 0 Then
-                    Str = lstCondicion.Items.Item(I)
+                    Condiciones = lstCondicion.Items.Item(I)
                 Else
-                    Str += IIf(rbtY.Checked = True, " AND ", " OR ") & lstCondicion.Items.Item(I)
+                    Condiciones += IIf(rbtY.Checked = True, " AND ", " OR ") & lstCondicion.Items.Item(I)
                 End If
             Next
         End If
@@ -52,9 +52,9 @@ Public Class frmPlantillas2
         Dim Palabras2() As String
         Dim I As Byte
         lstCondicion.Items.Clear()
-        If Str = "" Then Exit Sub
-        Palabras1 = Split(Str, " AND ")
-        Palabras2 = Split(Str, " OR ")
+        If Condiciones = "" Then Exit Sub
+        Palabras1 = Split(Condiciones, " AND ")
+        Palabras2 = Split(Condiciones, " OR ")
         ' More pieces wins: "N > 2 OR G < 5" splits into two on OR, one on AND, so O is chosen; a
         ' single condition keeps Y.
         If UBound(Palabras2) > UBound(Palabras1) Then

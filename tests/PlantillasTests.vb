@@ -92,10 +92,10 @@ Public Class PlantillasTests
         Llama(f, "cmdMete_Click", Nothing, EventArgs.Empty)
         f.rbtO.Checked = True
         Llama(f, "Button1_Click", Nothing, EventArgs.Empty)
-        Assert.Equal("Edad > 20 OR S <= 18", f.Str)
+        Assert.Equal("Edad > 20 OR S <= 18", f.Condiciones)
 
         Dim g As New frmPlantillas2()
-        g.Str = f.Str
+        g.Condiciones = f.Condiciones
         Llama(g, "frmPlantillas2_Load", Nothing, EventArgs.Empty)
         Assert.Equal(2, g.lstCondicion.Items.Count)
         Assert.Equal("Edad > 20", g.lstCondicion.Items(0))
@@ -117,21 +117,21 @@ Public Class PlantillasTests
     <Fact>
     Public Sub UnirYSepararConYOConUnaSolaCondicion()
         Dim f As New frmPlantillas2()
-        f.Str = "N > 2 AND G < 5 AND Ho > 10"
+        f.Condiciones = "N > 2 AND G < 5 AND Ho > 10"
         Llama(f, "frmPlantillas2_Load", Nothing, EventArgs.Empty)
         Assert.Equal(3, f.lstCondicion.Items.Count)
         Assert.True(f.rbtY.Checked)
         Llama(f, "Button1_Click", Nothing, EventArgs.Empty)
-        Assert.Equal("N > 2 AND G < 5 AND Ho > 10", f.Str)
+        Assert.Equal("N > 2 AND G < 5 AND Ho > 10", f.Condiciones)
 
-        f.Str = "N > 2"
+        f.Condiciones = "N > 2"
         Llama(f, "frmPlantillas2_Load", Nothing, EventArgs.Empty)
         Assert.Equal("N > 2", Assert.Single(f.lstCondicion.Items))
 
         ' An empty list gives an empty condition, which frmPlantillas leaves unchanged.
         f.lstCondicion.Items.Clear()
         Llama(f, "Button1_Click", Nothing, EventArgs.Empty)
-        Assert.Equal("", f.Str)
+        Assert.Equal("", f.Condiciones)
     End Sub
 
 End Class
