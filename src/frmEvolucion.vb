@@ -103,8 +103,8 @@ Partial Public Class frmEvolucion
 
         chkFiltro.Checked = False
         'Añade una fila nueva con el resultado de la simulación de un año.
-        Dim Di, Nc, Ncl, Ncim As Single
-        Dim TTuc, Ni As Integer
+        Dim IHi, Nc, Ncl, Ncim As Single
+        Dim TTuc, ti As Integer
         Dim Hoi As Single
         Dim filano As Int16
         Dim Gci, Si As Single
@@ -115,10 +115,10 @@ Partial Public Class frmEvolucion
         If (Not (dvEvolucion.Item(filano)("Ndc") > 0)) Or (Not (dvEvolucion.Item(filano)("Gdc") > 0)) Then Exit Sub
 
 
-        Ni = dvEvolucion.Item(filano)("Edad")
+        ti = dvEvolucion.Item(filano)("Edad")
         Si = dvEvolucion.Item(filano)("S")
         Ncl = dvEvolucion.Item(filano)("Ndc")
-        Di = dvEvolucion.Item(filano)("IH")
+        IHi = dvEvolucion.Item(filano)("IH")
         TTuc = dvEvolucion.Item(filano)("ttuc")
 
         Hoi = dvEvolucion.Item(filano)("Ho")
@@ -131,12 +131,12 @@ Partial Public Class frmEvolucion
 
         ' tenemos que calcularlo en base a sí mismo.
 
-        nuevafila("Ho") = Hod(modelo, 0, Ni + 1, Si, 0)
+        nuevafila("Ho") = Hod(modelo, 0, ti + 1, Si, 0)
 
 
-        nuevafila("Edad") = Ni + 1
+        nuevafila("Edad") = ti + 1
         ' Mortality starts from Ndc, the count left after any cut on the previous row, not from N.
-        nuevafila("N") = Mortalidade(modelo, Ncl, Ni, Ni + 1, Si, Di, chkMortalidad.Checked, TTuc)
+        nuevafila("N") = Mortalidade(modelo, Ncl, ti, ti + 1, Si, IHi, chkMortalidad.Checked, TTuc)
         nuevafila("S") = Si
 
 
@@ -159,7 +159,7 @@ Partial Public Class frmEvolucion
             Nc = dvEvolucion.Item(filano - TTuc)("Ndc")
             If Nc = 0 Then Nc = 0.0001
         End If
-        nuevafila("G") = Gp(modelo, Ni + 1, Gci, Hoi, nuevafila("Ho"), Ncl, nuevafila("N"), Ncim, TTuc, Ncl)
+        nuevafila("G") = Gp(modelo, ti + 1, Gci, Hoi, nuevafila("Ho"), Ncl, nuevafila("N"), Ncim, TTuc, Ncl)
 
 
         nuevafila("Dg") = ((nuevafila("G") * 4 / (nuevafila("N") * Math.PI)) ^ 0.5) * 100
@@ -175,35 +175,35 @@ Partial Public Class frmEvolucion
     End Sub
 
     ''' <summary>
-    ''' Spreads row Ncount's N over classes 0 to 120. filadesag holds the fraction of trees in each
+    ''' Spreads row filano's N over classes 0 to 120. filadesag holds the fraction of trees in each
     ''' class. Any error only shows a message, and rows already added stay.
     ''' </summary>
-    Private Sub hacer_desagregacion(ByVal Ncount As Int16)
+    Private Sub hacer_desagregacion(ByVal filano As Int16)
 
         'Crea una fila nueva para la desagregación
         Dim filadesag(120) As Single
         Try
 
-            Desagregacion(modelo, dvEvolucion.Item(Ncount)("Ho"), dvEvolucion.Item(Ncount)("Dg"), dvEvolucion.Item(Ncount)("Edad"), dvEvolucion.Item(Ncount)("N"), filadesag, dvEvolucion.Item(Ncount)("G"))
-            Dim vidareg As String
+            Desagregacion(modelo, dvEvolucion.Item(filano)("Ho"), dvEvolucion.Item(filano)("Dg"), dvEvolucion.Item(filano)("Edad"), dvEvolucion.Item(filano)("N"), filadesag, dvEvolucion.Item(filano)("G"))
+            Dim IdEvolucion As String
             Dim fila As DataRow
-            Dim vur As Single
-            Dim EAP As Int16
-            vidareg = dvEvolucion.Item(Ncount)("Id_Evolucion")
-            vur = dvEvolucion.Item(Ncount)("N")
-            EAP = dvEvolucion.Item(Ncount)("Edad")
+            Dim Npies As Single
+            Dim Edad As Int16
+            IdEvolucion = dvEvolucion.Item(filano)("Id_Evolucion")
+            Npies = dvEvolucion.Item(filano)("N")
+            Edad = dvEvolucion.Item(filano)("Edad")
             Dim n As Int16
             For n = 0 To 120
                 ' Rounding to 3 decimals skips classes holding fewer than 0.0005 trees.
-                If Math.Round(filadesag(n) * dvEvolucion.Item(Ncount)("N"), 3) > 0 Then
+                If Math.Round(filadesag(n) * dvEvolucion.Item(filano)("N"), 3) > 0 Then
                     fila = Ds.Tables("Desagregacion").NewRow
-                    fila("Id_Evolucion") = vidareg
-                    fila("N") = filadesag(n) * vur
+                    fila("Id_Evolucion") = IdEvolucion
+                    fila("N") = filadesag(n) * Npies
                     ' Class n is labelled by its midpoint, e.g. index 12 gives CD 12.5.
                     fila("CD") = n + 0.5
                     fila("Ne") = 0
                     fila("Id_Rodal") = Id
-                    fila("Edad") = EAP
+                    fila("Edad") = Edad
                     fila("Vu") = 1
                     Ds.Tables("Desagregacion").Rows.Add(fila)
                 End If
